@@ -61,7 +61,7 @@ namespace GarraVanUpgrade
             System.Diagnostics.Process[] OSProc;
             string fromDir = "", ToDir = "", strFullName = "", strNetworkPath = "";
             string[] folderstrings;
-            string strTempPath = "C:\\GarraVan" + strFinyear;
+            string strTempPath = System.Configuration.ConfigurationManager.AppSettings["InstallFolder"] ?? "C:\\GarraVan" + strFinyear;
             try
             {
                 // Every running GarraVan process is ended so its files are not locked during the
