@@ -10,7 +10,9 @@ rm -rf TestResults && mkdir -p TestResults
 status=0
 for dll in tests/*/bin/Debug/*.Tests.dll; do
   name=$(basename "$dll" .dll)
-  mono "$runner" "$dll" -noshadow -xml "TestResults/$name.xml" || status=1
+  # The runner sits beside the tests, so that Application.StartupPath is the tests' folder.
+  cp -n "$(dirname "$runner")"/* "$(dirname "$dll")/"
+  mono "$(dirname "$dll")/xunit.console.exe" "$dll" -noshadow -xml "TestResults/$name.xml" || status=1
 done
 python3 - <<'PY'
 import glob, xml.etree.ElementTree as ET

@@ -1,0 +1,25 @@
+/*
+ * Binds the layout of the full ITR6 return of 2014-15 to a strongly typed class derived from ReportClass.
+ */
+namespace ITR6XmlToPdf
+{
+    public class crITR6_2014_15 : CrystalDecisions.CrystalReports.Engine.ReportClass
+    {
+        public crITR6_2014_15()
+        {
+        }
+        /// <summary>
+        /// Short file name of the .rpt layout. The empty setter makes it a constant.
+        /// </summary>
+        public override string ResourceName
+        {
+            get
+            {
+                return "crITR6_2014_15.rpt";
+            }
+            set
+            {
+            }
+        }
+    }
+}
