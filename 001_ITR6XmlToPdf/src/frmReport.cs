@@ -28,7 +28,7 @@ namespace ITR6XmlToPdf
         /// Docked to fill the form; every path that succeeds ends by assigning its ReportSource and
         /// calling Show on it.
         /// </summary>
-        private CrystalDecisions.Windows.Forms.CrystalReportViewer crystalReportViewer1;
+        public CrystalDecisions.Windows.Forms.CrystalReportViewer crystalReportViewer1;
        
 
         public crITR6 crITR6Form;

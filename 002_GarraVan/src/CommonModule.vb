@@ -38,6 +38,16 @@ Module CommonModule
     Public blnIsOlderVersion As Boolean = False
     Public blnIsOnlyeFTALive As Boolean = False
     Public blnIsSoftLicenceActivated As Boolean = True
+    'shared by the screens
+    Public strVersion As String = "Version " & My.Application.Info.Version.ToString
+    Public strDongleStatus, strAstYr, mApplnVer As String
+    Public blnVerification As Boolean
+    Public reqWebSite As System.Net.WebRequest
+    'error summary shown by frmError
+    Public blnView As Boolean
+    Public strExlFile As String
+    Public strErrorSheet() As String
+    Public strErrorNo() As Integer
 
     Sub StoreExcelProcess()
         Dim allExcelProcesses() As Process
@@ -340,5 +350,20 @@ Module CommonModule
         strBase64 = objNode.Text
         objNode = Nothing : objXML = Nothing
         Return strBase64
+    End Function
+
+    ''' <summary>
+    ''' Writes a copy of the return XML without namespaces to the temporary folder and returns its
+    ''' path, so that DataSet.ReadXml names each table after its element alone.
+    ''' </summary>
+    Public Function strNewXmlFile(ByVal strXmlPath As String) As String
+        Dim doc As XDocument = XDocument.Load(strXmlPath)
+        For Each el As XElement In doc.Descendants()
+            el.Name = el.Name.LocalName
+            el.Attributes().Where(Function(a) a.IsNamespaceDeclaration).Remove()
+        Next
+        Dim strNewPath As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetFileName(strXmlPath))
+        doc.Save(strNewPath)
+        Return strNewPath
     End Function
 End Module

@@ -257,7 +257,7 @@ ProcessRow:
 
         pb1.Visible = False
         ' End stops the whole process, not only this form.
-        If DemoVersion Then
+        If blnDemoVersion Then
             MsgBox("Cannot Create XML in Demo Version", MsgBoxStyle.Exclamation)
             End
         End If

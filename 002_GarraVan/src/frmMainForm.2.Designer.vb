@@ -6,7 +6,7 @@ Partial Class frmMainForm
     Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
     Friend WithEvents TabPage7 As System.Windows.Forms.TabPage
     Friend WithEvents TabPage8 As System.Windows.Forms.TabPage
-    Friend WithEvents pbFNF As System.Windows.Forms.PictureBox
+    Friend WithEvents pbMISAZO As System.Windows.Forms.PictureBox
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Public WithEvents btnPrint As System.Windows.Forms.Button

@@ -168,6 +168,91 @@ Partial Public Class frmMainForm
 
 
     End Sub
+    ''' <summary>
+    ''' Opens ITR.dll beside the program, lists its assessment years in both year lists and
+    ''' captions the tabs, which the tab control draws itself.
+    ''' </summary>
+    Private Sub frmMainForm_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+        strAppPath = Application.StartupPath
+        connITR = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strAppPath & "\" & strITRDatabase)
+        TabPage5.Text = "Generate XML"
+        TabPage6.Text = "XML to PDF"
+        TabPage7.Text = "Convert Files"
+        TabPage8.Text = "26AS Import"
+        TabPage4.Text = "Tax Audit"
+        TabPage2.Text = "Log"
+        TabPage9.Text = "Support"
+        Dim cmdSel As New OleDbCommand("SELECT DISTINCT Assyear from ITR where Active =-1 order by Assyear desc", connITR)
+        connITR.Open()
+        Dim drSel As OleDbDataReader = cmdSel.ExecuteReader()
+        cmbAY.Items.Clear()
+        cmbAY2.Items.Clear()
+        Do While drSel.Read()
+            cmbAY.Items.Add(drSel("Assyear").ToString)
+            cmbAY2.Items.Add(drSel("Assyear").ToString)
+        Loop
+        drSel.Close()
+        connITR.Close()
+    End Sub
+    ''' <summary>
+    ''' Reads the settings of a form for an assessment year from ITR.dll: its template and sample,
+    ''' its rules database (conn), schema, root element, namespaces, file-name prefix, Excel
+    ''' version and description. A form that ITR.dll does not list leaves them all empty.
+    ''' </summary>
+    Private Sub SetVariables(ByVal strForm As String, ByVal strYear As String)
+        Dim cmdSel As New OleDbCommand("SELECT * from ITR where Active =-1 and FormNo = ? and Assyear = ? order by SrNo desc", connITR)
+        cmdSel.Parameters.AddWithValue("@FormNo", strForm)
+        cmdSel.Parameters.AddWithValue("@Assyear", strYear)
+        ' With no row for the form, every value reads as empty.
+        Dim ds As New DataSet
+        Dim da As New OleDbDataAdapter(cmdSel)
+        da.Fill(ds, "ITR")
+        Dim drForm As DataRow = ds.Tables("ITR").NewRow()
+        If ds.Tables("ITR").Rows.Count > 0 Then drForm = ds.Tables("ITR").Rows(0)
+        strDllName = drForm("DllName").ToString
+        strTemplatePath = ""
+        strSamplePath = ""
+        strDatabase = ""
+        conn = Nothing
+        If strDllName <> "" Then
+            strTemplatePath = strAppPath & "\" & drForm("TemplateName").ToString
+            strSamplePath = strAppPath & "\" & drForm("SampleName").ToString
+            strDatabase = strAppPath & "\" & strDllName
+            conn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDatabase)
+        End If
+        strSchemaName = drForm("SchemaName").ToString
+        strRootElement = drForm("RootElement").ToString
+        strRootElementId = drForm("RootElementId").ToString
+        strNamespace = drForm("Namespace").ToString
+        strNamespaceToBeReplace = drForm("NamespaceToBeReplace").ToString
+        strNamespaceToBeReplace1 = drForm("NamespaceToBeReplace1").ToString
+        strNamespaceToBeReplace2 = drForm("NamespaceToBeReplace2").ToString
+        strNamespaceReplace = drForm("NamespaceReplace").ToString
+        strFileNamePrefix = drForm("FileNamePrefix").ToString
+        strExcelCurrentVersion = drForm("ExcelVersion").ToString
+        lblDescription.Text = drForm("Description").ToString
+    End Sub
+    Private Sub btnOpenTemplate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenTemplate.Click
+        OpenFormFile(strTemplatePath, "Template")
+    End Sub
+    Private Sub btnOpenSample_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenSample.Click
+        OpenFormFile(strSamplePath, "Sample")
+    End Sub
+    ''' <summary>
+    ''' Hands the file to the program associated with it. strWhat names it in the message shown
+    ''' when no form is chosen or the file is missing.
+    ''' </summary>
+    Private Sub OpenFormFile(ByVal strPath As String, ByVal strWhat As String)
+        If Not File.Exists(strPath) Then
+            MessageBox.Show("Could not find " & strWhat & ". Please select Assessment Year and Form No.", strMessageboxCaption, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        Try
+            System.Diagnostics.Process.Start(strPath)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, strMessageboxCaption, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
 #End Region
 
 End Class

@@ -82,20 +82,20 @@ Public Class frmPrintForm1
         ' dsSchema must be loaded before the copy, because UpdateFields fills only tables and
         ' columns the schema defines.
         UpdateXml()
-        Dim frmRpt As New frmReport
+        Dim frmRpt As New ITR6XmlToPdf.frmReport
         Dim rptdoc As ReportDocument
         Dim pf As New ParameterField
         Dim pgMargins As CrystalDecisions.Shared.PageMargins
         pgMargins = New CrystalDecisions.Shared.PageMargins
         If blnVerification = True Then
-            rptdoc = New ITR_V
+            rptdoc = New ITR6XmlToPdf.crITRV
         Else
             If chkQD.Checked Then
                 rptdoc = New QuatitDet
             ElseIf strFormNo = "ITR5" Then
-                rptdoc = New ITR5
+                rptdoc = New ITR6XmlToPdf.crITR5
             Else
-                rptdoc = New ITR6
+                rptdoc = New ITR6XmlToPdf.crITR6
             End If
         End If
         rptdoc.SetDataSource(dsSchema)
@@ -128,7 +128,7 @@ Public Class frmPrintForm1
         frmRpt.CrystalReportViewer1.ShowRefreshButton = False
         frmRpt.CrystalReportViewer1.Zoom(1)
         ' The demo build shows the report but offers no printing or export.
-        If DemoVersion = True Then
+        If blnDemoVersion = True Then
             frmRpt.CrystalReportViewer1.ShowPrintButton = False
             frmRpt.CrystalReportViewer1.ShowExportButton = False
         End If

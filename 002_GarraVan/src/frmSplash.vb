@@ -34,7 +34,7 @@ Public Class frmSplash
         Dim retVal, DeviceAddress, ByteAddress As Integer
         Dim strContents As String
         strDongleStatus = "Dongle Not found - Demo Copy"
-        DemoVersion = True
+        blnDemoVersion = True
         ByteAddress = 90
         DeviceAddress = 7
         ' The placeholder is the same length as the expected "ITR0910".
@@ -42,14 +42,14 @@ Public Class frmSplash
         Try
             retVal = DogRead(DeviceAddress, ByteAddress, strContents)
         Catch ex As Exception
-            DemoVersion = True
+            blnDemoVersion = True
         End Try
         ' Only contents of exactly "ITR0910" leave demo mode. Any other contents keep the demo
         ' defaults set above.
         If strContents = "ITR0910" Then
             ' Takes the text from the sixth character on, so "ITR0910" gives "10".
             strAstYr = Mid(strContents, 6)
-            DemoVersion = False
+            blnDemoVersion = False
             ByteAddress = 60
             DeviceAddress = 5
             strContents = "AAAAA"

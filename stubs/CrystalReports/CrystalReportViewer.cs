@@ -22,6 +22,14 @@ namespace CrystalDecisions.Windows.Forms
         public int ActiveViewIndex { get; set; }
         public string SelectionFormula { get; set; }
         public string ViewTimeSelectionFormula { get; set; }
+        public bool ShowRefreshButton { get; set; } = true;
+        public bool ShowPrintButton { get; set; } = true;
+        public bool ShowExportButton { get; set; } = true;
+
+        /// Zoom level: 1 is the whole page, 2 the page width, otherwise a percentage.
+        public void Zoom(int ZoomLevel)
+        {
+        }
 
         public object ReportSource
         {
@@ -32,6 +40,9 @@ namespace CrystalDecisions.Windows.Forms
                 tables.TabPages.Clear();
                 var report = value as ReportDocument;
                 title.Text = report is ReportClass typed ? typed.ResourceName : report?.GetType().Name;
+                if (report != null)
+                    foreach (var parameter in report.ParameterValues)
+                        title.Text += "   " + parameter.Key + " = " + parameter.Value;
                 DataSet data = report?.DataSource as DataSet;
                 if (report?.DataSource is DataTable table) data = table.DataSet;
                 if (data == null) return;

@@ -14,10 +14,47 @@ namespace CrystalDecisions.CrystalReports.Engine
 
         public ReportDefinition ReportDefinition { get; } = new ReportDefinition();
 
+        /// The values given to the report's parameters, by name.
+        public Dictionary<string, object> ParameterValues { get; } = new Dictionary<string, object>();
+
+        public PrintOptions PrintOptions { get; } = new PrintOptions();
+
+        /// The layout's subreports; there is no layout here, so there are none.
+        public Subreports Subreports { get; } = new Subreports();
+
         public void SetDataSource(object dataSet)
         {
             DataSource = dataSet;
         }
+
+        public void SetParameterValue(string name, object val)
+        {
+            ParameterValues[name] = val;
+        }
+
+        /// Checks the data source against the layout's tables; with no layout there is nothing to check.
+        public void VerifyDatabase()
+        {
+        }
+    }
+
+    public class PrintOptions
+    {
+        public CrystalDecisions.Shared.PageMargins PageMargins { get; private set; }
+
+        public void ApplyPageMargins(CrystalDecisions.Shared.PageMargins margins)
+        {
+            PageMargins = margins;
+        }
+    }
+
+    public class Subreports
+    {
+        readonly List<ReportDocument> reports = new List<ReportDocument>();
+
+        public int Count => reports.Count;
+
+        public ReportDocument this[int index] => reports[index];
     }
 
     /// The base of a typed report; ResourceName names its layout.
@@ -42,6 +79,18 @@ namespace CrystalDecisions.CrystalReports.Engine
     public class Section
     {
     }
+
+    public class ReportObjects
+    {
+    }
+
+    public class ReportObject
+    {
+    }
+
+    public class SubreportObject : ReportObject
+    {
+    }
 }
 
 namespace CrystalDecisions.Shared
@@ -52,6 +101,19 @@ namespace CrystalDecisions.Shared
 
     public class RequestContext
     {
+    }
+
+    public class ParameterField
+    {
+    }
+
+    /// Margins in twips.
+    public struct PageMargins
+    {
+        public int bottomMargin;
+        public int leftMargin;
+        public int rightMargin;
+        public int topMargin;
     }
 }
 

@@ -20,6 +20,11 @@ namespace Microsoft.Office.Interop.Excel
 
         public Workbooks Workbooks { get; }
 
+        /// Ends this Excel: there is no process to end, so nothing is left to do.
+        public void Quit()
+        {
+        }
+
         /// Asks the user for a path with a save dialog; returns it, or false when cancelled.
         public object GetSaveAsFilename(object InitialFilename, object FileFilter, object FilterIndex, object Title, object ButtonText)
         {

@@ -14,6 +14,13 @@ namespace Microsoft.Office.Interop.Excel
             wb.Book.CreateSheet("Sheet1");
             return wb;
         }
+
+        /// Opens an existing .xls file.
+        public Workbook Open(string Filename, object UpdateLinks = null, object ReadOnly = null)
+        {
+            using (var stream = new FileStream(Filename, FileMode.Open, FileAccess.Read))
+                return new Workbook(new HSSFWorkbook(stream), Filename);
+        }
     }
 
     public class Workbook
@@ -30,6 +37,9 @@ namespace Microsoft.Office.Interop.Excel
 
         public Sheets Sheets { get; }
 
+        /// The same sheets: Worksheets[name] or Worksheets[n], n from 1.
+        public Sheets Worksheets => Sheets;
+
         public void SaveAs(object Filename, object FileFormat, object Password, object WriteResPassword, object ReadOnlyRecommended, object CreateBackup,
             XlSaveAsAccessMode AccessMode, object ConflictResolution, object AddToMru, object TextCodepage, object TextVisualLayout, object Local)
         {
@@ -44,7 +54,7 @@ namespace Microsoft.Office.Interop.Excel
         }
 
         /// Saves first when SaveChanges is true and the workbook has a path.
-        public void Close(object SaveChanges, object Filename, object RouteWorkbook)
+        public void Close(object SaveChanges = null, object Filename = null, object RouteWorkbook = null)
         {
             if (Filename is string name) Path = name;
             if (SaveChanges is bool save && save && Path != null) Save();
@@ -59,6 +69,18 @@ namespace Microsoft.Office.Interop.Excel
         internal Sheets(Workbook owner)
         {
             this.owner = owner;
+        }
+
+        /// The sheet of that name, or the n-th sheet (from 1); throws when there is none.
+        public Worksheet this[object Index]
+        {
+            get
+            {
+                IWorkbook book = owner.Book;
+                ISheet sheet = Index is string name ? book.GetSheet(name) : book.GetSheetAt(System.Convert.ToInt32(Index) - 1);
+                if (sheet == null) throw new System.ArgumentException("No sheet " + Index);
+                return new Worksheet(book, sheet);
+            }
         }
 
         /// Adds a sheet before the active one (as Excel does when no position is given) and makes

@@ -1,0 +1,191 @@
+' Stand-in for the OLE DB provider (System.Data.OleDb), which Mono does not have: the called members
+' of its connection, command, parameters, reader and adapter. A Jet database (the program's .dll
+' databases) is a SQLite file, reached through Mono.Data.Sqlite; Jet's "SELECT TOP n" is passed on
+' as SQLite's LIMIT. OLE DB binds "?" by position and so does this stand-in.
+Imports System.Text.RegularExpressions
+Imports Mono.Data.Sqlite
+
+Namespace Global.System.Data.OleDb
+
+    Public Class OleDbConnection
+        Implements IDisposable
+
+        Friend Sqlite As SqliteConnection
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(ByVal connectionString As String)
+            Me.ConnectionString = connectionString
+        End Sub
+
+        Public Property ConnectionString As String
+
+        Public ReadOnly Property State As ConnectionState
+            Get
+                If Sqlite Is Nothing Then Return ConnectionState.Closed
+                Return Sqlite.State
+            End Get
+        End Property
+
+        ''' <summary>The file named by "Data Source=", with this machine's path separator.</summary>
+        Friend ReadOnly Property DataSource As String
+            Get
+                Dim m As Match = Regex.Match(ConnectionString, "Data Source=([^;]*)", RegexOptions.IgnoreCase)
+                Return m.Groups(1).Value.Trim().Replace("\"c, IO.Path.DirectorySeparatorChar)
+            End Get
+        End Property
+
+        Public Sub Open()
+            Sqlite = New SqliteConnection("Data Source=" & DataSource & ";FailIfMissing=True")
+            Sqlite.Open()
+        End Sub
+
+        Public Sub Close()
+            If Sqlite IsNot Nothing Then Sqlite.Close()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Close()
+        End Sub
+    End Class
+
+    Public Class OleDbParameter
+        Public Sub New(ByVal name As String, ByVal value As Object)
+            ParameterName = name
+            Me.Value = value
+        End Sub
+
+        Public Property ParameterName As String
+        Public Property Value As Object
+    End Class
+
+    Public Class OleDbParameterCollection
+        Inherits Collections.Generic.List(Of OleDbParameter)
+
+        Public Function AddWithValue(ByVal parameterName As String, ByVal value As Object) As OleDbParameter
+            Dim p As New OleDbParameter(parameterName, value)
+            Add(p)
+            Return p
+        End Function
+    End Class
+
+    Public Class OleDbCommand
+        Implements IDisposable
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(ByVal cmdText As String)
+            CommandText = cmdText
+        End Sub
+
+        Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection)
+            CommandText = cmdText
+            Me.Connection = connection
+        End Sub
+
+        Public Property CommandText As String
+        Public Property Connection As OleDbConnection
+        Public ReadOnly Property Parameters As New OleDbParameterCollection
+
+        ''' <summary>The SQLite command for this text and its parameters, in order.</summary>
+        Friend Function ToSqlite() As SqliteCommand
+            Dim sql As String = Regex.Replace(CommandText, "^(\s*select\s+(?:distinct\s+)?)top\s+(\d+)\s+(.*)$", "$1$3 LIMIT $2", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            Dim cmd As New SqliteCommand(sql, Connection.Sqlite)
+            For Each p As OleDbParameter In Parameters
+                cmd.Parameters.Add(New SqliteParameter With {.Value = p.Value})
+            Next
+            Return cmd
+        End Function
+
+        Public Function ExecuteReader() As OleDbDataReader
+            Return New OleDbDataReader(ToSqlite().ExecuteReader())
+        End Function
+
+        Public Function ExecuteNonQuery() As Integer
+            Return ToSqlite().ExecuteNonQuery()
+        End Function
+
+        Public Function ExecuteScalar() As Object
+            Return ToSqlite().ExecuteScalar()
+        End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
+    End Class
+
+    Public Class OleDbDataReader
+        Implements IDisposable
+
+        Private ReadOnly reader As IDataReader
+        Private ReadOnly blnHasRows As Boolean
+
+        Friend Sub New(ByVal reader As SqliteDataReader)
+            Me.reader = reader
+            blnHasRows = reader.HasRows
+        End Sub
+
+        Public ReadOnly Property HasRows As Boolean
+            Get
+                Return blnHasRows
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal name As String) As Object
+            Get
+                Return reader(name)
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal ordinal As Integer) As Object
+            Get
+                Return reader(ordinal)
+            End Get
+        End Property
+
+        Public Function Read() As Boolean
+            Return reader.Read()
+        End Function
+
+        Public Sub Close()
+            reader.Close()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Close()
+        End Sub
+    End Class
+
+    Public Class OleDbDataAdapter
+        Implements IDisposable
+
+        Public Sub New(ByVal selectCommand As OleDbCommand)
+            Me.SelectCommand = selectCommand
+        End Sub
+
+        Public Sub New(ByVal selectCommandText As String, ByVal selectConnection As OleDbConnection)
+            SelectCommand = New OleDbCommand(selectCommandText, selectConnection)
+        End Sub
+
+        Public Property SelectCommand As OleDbCommand
+
+        ''' <summary>
+        ''' Adds the rows to the table named srcTable (made when absent); a closed connection is
+        ''' opened for the read and closed again.
+        ''' </summary>
+        Public Function Fill(ByVal dataSet As DataSet, ByVal srcTable As String) As Integer
+            Dim connection As OleDbConnection = SelectCommand.Connection
+            Dim blnOpened As Boolean = connection.State <> ConnectionState.Open
+            If blnOpened Then connection.Open()
+            Try
+                Return New SqliteDataAdapter(SelectCommand.ToSqlite()).Fill(dataSet, srcTable)
+            Finally
+                If blnOpened Then connection.Close()
+            End Try
+        End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
+    End Class
+End Namespace
