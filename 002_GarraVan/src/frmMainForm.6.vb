@@ -106,10 +106,9 @@ Partial Public Class frmMainForm
         blnValidateXML = False
 
         Dim reader As XmlTextReader = New XmlTextReader(strXMLFileName)
-        ' With no resolver, external references are not fetched while reading.
-        reader.XmlResolver = Nothing
+        ' Under Mono a validating reader without a resolver skips the schema, so the default
+        ' resolver stays.
         Dim XmlRead As XmlValidatingReader = New XmlValidatingReader(reader)
-        XmlRead.XmlResolver = Nothing
         XmlRead.ValidationType = ValidationType.Schema
         Dim xmlSchema As XmlSchemaCollection = New XmlSchemaCollection()
         xmlSchema.Add("", strAppPath & "\" & strSchemaName)

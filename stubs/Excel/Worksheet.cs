@@ -25,6 +25,21 @@ namespace Microsoft.Office.Interop.Excel
         /// Every cell of the sheet: Cells[row, column], both from 1.
         public Range Cells { get; }
 
+        /// Protects the sheet with a password, as Excel does.
+        public void Protect(object Password = null)
+        {
+            Sheet.ProtectSheet(Password as string ?? "");
+        }
+
+        /// Lifts the protection; a wrong password is refused, as Excel does.
+        public void Unprotect(object Password = null)
+        {
+            var sheet = (NPOI.HSSF.UserModel.HSSFSheet)Sheet;
+            if (sheet.Protect && sheet.Password != (short)NPOI.POIFS.Crypt.CryptoFunctions.CreateXorVerifier1(Password as string ?? ""))
+                throw new InvalidOperationException("The password you supplied is not correct.");
+            Sheet.ProtectSheet(null);
+        }
+
         /// One cell by its address, e.g. Range("B4").
         public Range Range(object Cell1, object Cell2 = null)
         {
@@ -57,7 +72,62 @@ namespace Microsoft.Office.Interop.Excel
             set { new Range(sheet, Convert.ToInt32(RowIndex) - 1, Convert.ToInt32(ColumnIndex) - 1).Value = value; }
         }
 
-        ICell Cell(bool create)
+        /// The fill of the cell.
+        public Interior Interior => new Interior(this);
+
+        /// Writes a formula, e.g. "=B9-B10"; reading Value then evaluates it.
+        public object Formula
+        {
+            set
+            {
+                string formula = Convert.ToString(value);
+                if (formula.StartsWith("=")) Cell(true).SetCellFormula(formula.Substring(1));
+                else Value = formula;
+            }
+        }
+
+        /// Empties the cell; a row left with no cells goes too.
+        public void ClearContents()
+        {
+            IRow r = sheet.Sheet.GetRow(row);
+            ICell cell = r?.GetCell(column);
+            if (cell == null) return;
+            r.RemoveCell(cell);
+            if (r.PhysicalNumberOfCells == 0) sheet.Sheet.RemoveRow(r);
+        }
+
+        /// Puts a comment on the cell, in place of any it had.
+        public object AddComment(object Text)
+        {
+            ICell cell = Cell(true);
+            cell.RemoveCellComment();
+            ICreationHelper helper = sheet.Book.GetCreationHelper();
+            IClientAnchor anchor = helper.CreateClientAnchor();
+            anchor.Col1 = column + 1;
+            anchor.Col2 = column + 5;
+            anchor.Row1 = row;
+            anchor.Row2 = row + 4;
+            IDrawing drawing = sheet.Sheet.DrawingPatriarch ?? sheet.Sheet.CreateDrawingPatriarch();
+            IComment comment = drawing.CreateCellComment(anchor);
+            comment.String = helper.CreateRichTextString(Convert.ToString(Text));
+            cell.CellComment = comment;
+            return comment;
+        }
+
+        /// Removes the comments of this cell, or of every cell of the sheet for Cells.
+        public void ClearComments()
+        {
+            if (row >= 0)
+            {
+                Cell(false)?.RemoveCellComment();
+                return;
+            }
+            foreach (IRow r in sheet.Sheet)
+                foreach (ICell cell in r.Cells)
+                    cell.RemoveCellComment();
+        }
+
+        internal ICell Cell(bool create)
         {
             IRow r = sheet.Sheet.GetRow(row) ?? (create ? sheet.Sheet.CreateRow(row) : null);
             return r?.GetCell(column) ?? (create ? r.CreateCell(column) : null);
@@ -70,8 +140,18 @@ namespace Microsoft.Office.Interop.Excel
             {
                 ICell cell = Cell(false);
                 if (cell == null) return null;
-                CellType type = cell.CellType == CellType.Formula ? cell.CachedFormulaResultType : cell.CellType;
-                switch (type)
+                if (cell.CellType == CellType.Formula)
+                {
+                    CellValue result = sheet.Book.GetCreationHelper().CreateFormulaEvaluator().Evaluate(cell);
+                    switch (result.CellType)
+                    {
+                        case CellType.String: return result.StringValue;
+                        case CellType.Numeric: return result.NumberValue;
+                        case CellType.Boolean: return result.BooleanValue;
+                        default: return null;
+                    }
+                }
+                switch (cell.CellType)
                 {
                     case CellType.String: return cell.StringCellValue;
                     case CellType.Numeric: return cell.NumericCellValue;
@@ -102,6 +182,40 @@ namespace Microsoft.Office.Interop.Excel
                 default:
                     cell.SetCellValue(Convert.ToDouble(value));
                     break;
+            }
+        }
+    }
+
+    /// The fill of one cell, by Excel's ColorIndex (1 black, 2 white, 3 red, 6 yellow ...;
+    /// xlNone, -4142, for no fill).
+    public class Interior
+    {
+        public const int xlNone = -4142;
+        readonly Range range;
+
+        internal Interior(Range range)
+        {
+            this.range = range;
+        }
+
+        public object ColorIndex
+        {
+            get
+            {
+                ICell cell = range.Cell(false);
+                if (cell == null || cell.CellStyle.FillPattern == FillPattern.NoFill) return xlNone;
+                return cell.CellStyle.FillForegroundColor - 7;
+            }
+            set
+            {
+                int index = Convert.ToInt32(value);
+                ICell cell = range.Cell(true);
+                IWorkbook book = cell.Sheet.Workbook;
+                ICellStyle style = book.CreateCellStyle();
+                style.CloneStyleFrom(cell.CellStyle);
+                style.FillPattern = index == xlNone ? FillPattern.NoFill : FillPattern.SolidForeground;
+                if (index != xlNone) style.FillForegroundColor = (short)(index + 7);
+                cell.CellStyle = style;
             }
         }
     }

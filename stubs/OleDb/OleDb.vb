@@ -1,9 +1,12 @@
 ' Stand-in for the OLE DB provider (System.Data.OleDb), which Mono does not have: the called members
 ' of its connection, command, parameters, reader and adapter. A Jet database (the program's .dll
 ' databases) is a SQLite file, reached through Mono.Data.Sqlite; Jet's "SELECT TOP n" is passed on
-' as SQLite's LIMIT. OLE DB binds "?" by position and so does this stand-in.
+' as SQLite's LIMIT. OLE DB binds "?" by position and so does this stand-in. A connection whose
+' Extended Properties name Excel reads a worksheet of an .xls as a table through NPOI, as Jet does:
+' "SELECT * FROM [Sheet$]", the first row gives the column names, every value is text (IMEX=1).
 Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
+Imports NPOI.SS.UserModel
 
 Namespace Global.System.Data.OleDb
 
@@ -11,6 +14,7 @@ Namespace Global.System.Data.OleDb
         Implements IDisposable
 
         Friend Sqlite As SqliteConnection
+        Friend Workbook As IWorkbook
 
         Public Sub New()
         End Sub
@@ -23,6 +27,7 @@ Namespace Global.System.Data.OleDb
 
         Public ReadOnly Property State As ConnectionState
             Get
+                If Workbook IsNot Nothing Then Return ConnectionState.Open
                 If Sqlite Is Nothing Then Return ConnectionState.Closed
                 Return Sqlite.State
             End Get
@@ -37,13 +42,53 @@ Namespace Global.System.Data.OleDb
         End Property
 
         Public Sub Open()
+            If ConnectionString.IndexOf("Excel", StringComparison.OrdinalIgnoreCase) >= 0 Then
+                Using stream As New IO.FileStream(DataSource, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
+                    Workbook = New NPOI.HSSF.UserModel.HSSFWorkbook(stream)
+                End Using
+                Return
+            End If
             Sqlite = New SqliteConnection("Data Source=" & DataSource & ";FailIfMissing=True")
             Sqlite.Open()
         End Sub
 
         Public Sub Close()
+            Workbook = Nothing
             If Sqlite IsNot Nothing Then Sqlite.Close()
         End Sub
+
+        ''' <summary>
+        ''' The worksheet that "SELECT * FROM [name$]" names, as Jet reads it: one column per column
+        ''' of the used range, named by the first row (F1, F2 ... where it is blank), then a row per
+        ''' sheet row, values as the cells show them, empty cells as DBNull.
+        ''' </summary>
+        Friend Function ReadSheet(ByVal sql As String) As DataTable
+            Dim strSheet As String = Regex.Match(sql, "\[(.*?)\$").Groups(1).Value
+            Dim sheet As ISheet = Workbook.GetSheet(strSheet)
+            If sheet Is Nothing Then Throw New InvalidOperationException("The Microsoft Jet database engine could not find the object '" & strSheet & "$'.")
+            Dim formatter As New DataFormatter()
+            Dim intCols As Integer = 0
+            For Each r As IRow In sheet
+                intCols = Math.Max(intCols, r.LastCellNum)
+            Next
+            Dim dt As New DataTable(strSheet)
+            Dim header As IRow = sheet.GetRow(sheet.FirstRowNum)
+            For c As Integer = 0 To intCols - 1
+                Dim strName As String = If(header Is Nothing, "", formatter.FormatCellValue(header.GetCell(c)))
+                If strName = "" Or dt.Columns.Contains(strName) Then strName = "F" & (c + 1)
+                dt.Columns.Add(strName)
+            Next
+            For r As Integer = sheet.FirstRowNum + 1 To sheet.LastRowNum
+                Dim dr As DataRow = dt.NewRow()
+                Dim row As IRow = sheet.GetRow(r)
+                For c As Integer = 0 To intCols - 1
+                    Dim strValue As String = If(row Is Nothing, "", formatter.FormatCellValue(row.GetCell(c)))
+                    If strValue <> "" Then dr(c) = strValue
+                Next
+                dt.Rows.Add(dr)
+            Next
+            Return dt
+        End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
             Close()
@@ -179,6 +224,12 @@ Namespace Global.System.Data.OleDb
             Dim blnOpened As Boolean = connection.State <> ConnectionState.Open
             If blnOpened Then connection.Open()
             Try
+                If connection.Workbook IsNot Nothing Then
+                    Dim dt As DataTable = connection.ReadSheet(SelectCommand.CommandText)
+                    dt.TableName = srcTable
+                    dataSet.Merge(dt, False, MissingSchemaAction.Add)
+                    Return dt.Rows.Count
+                End If
                 Return New SqliteDataAdapter(SelectCommand.ToSqlite()).Fill(dataSet, srcTable)
             Finally
                 If blnOpened Then connection.Close()

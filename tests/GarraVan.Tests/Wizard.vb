@@ -20,3 +20,26 @@ Module Wizard
         Return frm
     End Function
 End Module
+
+''' <summary>
+''' Answers the message boxes that a step shows (Enter, the default button) while it runs.
+''' </summary>
+Module Dialogs
+    Public Sub WithDialogsAnswered(ByVal action As Action)
+        Dim blnDone As Boolean = False
+        Dim answerer As New Threading.Thread(
+            Sub()
+                Do Until blnDone
+                    Threading.Thread.Sleep(700)
+                    Process.Start("xdotool", "key Return").WaitForExit()
+                Loop
+            End Sub)
+        answerer.Start()
+        Try
+            action()
+        Finally
+            blnDone = True
+            answerer.Join()
+        End Try
+    End Sub
+End Module
