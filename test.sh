@@ -4,6 +4,8 @@
 set -uo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
+# The wizard expects a day-first date format (its log is read back by it).
+export LANG=en_IN.UTF-8
 dotnet build ITRWizard.sln -nologo -v q || exit 1
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472)/xunit.console.exe
 rm -rf TestResults && mkdir -p TestResults

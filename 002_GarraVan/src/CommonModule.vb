@@ -366,4 +366,15 @@ Module CommonModule
         doc.Save(strNewPath)
         Return strNewPath
     End Function
+
+    Private blnExiting As Boolean
+    ''' <summary>
+    ''' Application.Exit, once. Under Mono, Application.Exit runs the Closing handler of every form
+    ''' and does not stop those that call it again.
+    ''' </summary>
+    Public Sub ExitApplication()
+        If blnExiting Then Exit Sub
+        blnExiting = True
+        System.Windows.Forms.Application.Exit()
+    End Sub
 End Module

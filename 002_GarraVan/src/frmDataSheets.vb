@@ -16,7 +16,7 @@ Public Class frmDataSheets
     ''' Close.
     ''' </summary>
     Private Sub frmDataSheets_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        Application.Exit()
+        ExitApplication()
     End Sub
 
     Private Sub frmDataSheets_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

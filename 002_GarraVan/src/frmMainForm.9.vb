@@ -37,7 +37,7 @@ Partial Public Class frmMainForm
             Exit Sub
         End If
         ' Clear the binding before rebuilding the table so the grid does not keep the old rows.
-        dgSummary.DataSource = ""
+        dgSummary.DataSource = Nothing
         Dim Row As String()
         Dim logTable As New DataTable
         Dim dt As New DataColumn

@@ -63,7 +63,7 @@ Public Class frmPrintCreate
     Private Sub frmPrintCreate_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Closing this window quits the whole application, including any forms that were hidden
         ' rather than closed.
-        Application.Exit()
+        ExitApplication()
     End Sub
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Application.Exit()

@@ -53,6 +53,6 @@ Public Class frmReadXML
     End Sub
 
     Private Sub frmReadXML_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        Application.Exit()
+        ExitApplication()
     End Sub
 End Class

@@ -66,7 +66,7 @@ Public Class frmSplash
     End Sub
     Private Sub frmSplash_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Closing this form by any route ends the program, including forms opened from it.
-        Application.Exit()
+        ExitApplication()
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         End

@@ -16,6 +16,6 @@ Public Class frmWelcome
     End Sub
 
     Private Sub frmWelcome_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        Application.Exit()
+        ExitApplication()
     End Sub
 End Class

@@ -1,5 +1,7 @@
 Imports System.Xml.Linq
 Imports GarraVan
+Imports NPOI.HSSF.UserModel
+Imports NPOI.SS.UserModel
 
 Public Class CreateXmlTests
     Implements IDisposable
@@ -47,5 +49,104 @@ Public Class CreateXmlTests
                      doc.Descendants(ITRForm + "ShareHolderInfo").Select(Function(x) String.Join("|", x.Elements().Select(Function(v) v.Value))))
         Assert.Equal("Mumbai", doc.Descendants(ITRForm + "IntermediaryCity").Single().Value)
         Assert.EndsWith(",AAACA1234F,ACME TRADERS PRIVATE LIMITED,2015-16,ITR6", File.ReadAllLines(strLog).Single())
+        Invoke(frm, "ReadLog")
+        Assert.Equal("1", frm.lblTotatLogCount.Text)
+    End Sub
+
+    ''' <summary>The sample with some cells changed (sheet, cell, value; Nothing empties the cell).</summary>
+    Private Sub EditWorkbook(ByVal ParamArray edits()() As Object)
+        Dim book As IWorkbook
+        Using stream As New FileStream(CommonModule.strExcelPath, FileMode.Open)
+            book = New HSSFWorkbook(stream)
+        End Using
+        For Each edit() As Object In edits
+            Dim address As New NPOI.SS.Util.CellReference(CStr(edit(1)))
+            Dim row As IRow = If(book.GetSheet(CStr(edit(0))).GetRow(address.Row), book.GetSheet(CStr(edit(0))).CreateRow(address.Row))
+            Dim cell As ICell = If(row.GetCell(address.Col), row.CreateCell(address.Col))
+            If edit(2) Is Nothing Then
+                cell.SetBlank()
+            ElseIf TypeOf edit(2) Is String Then
+                cell.SetCellValue(CStr(edit(2)))
+            Else
+                cell.SetCellValue(CDbl(edit(2)))
+            End If
+        Next
+        Using stream As New FileStream(CommonModule.strExcelPath, FileMode.Create)
+            book.Write(stream)
+        End Using
+    End Sub
+
+    ''' <summary>Runs the template and data checks of Create XML, as its button does.</summary>
+    Private Function ValidateWorkbook(ByVal frm As frmMainForm) As Boolean
+        CommonModule.dsDll.Reset()
+        CommonModule.dsDllCopy.Reset()
+        CommonModule.dsExcel.Reset()
+        CommonModule.dsMain.Reset()
+        Dim blnValid As Boolean
+        WithDialogsAnswered(Sub() blnValid = CBool(Invoke(frm, "ValidateExcelTemplate")) AndAlso CBool(Invoke(frm, "validateExcelData")))
+        Return blnValid
+    End Function
+
+    ''' <summary>The comment of each marked cell of a sheet, by address; marked cells are yellow.</summary>
+    Private Function MarkedCells(ByVal strSheet As String) As Dictionary(Of String, String)
+        Dim colMarked As New Dictionary(Of String, String)
+        Using stream As New FileStream(CommonModule.strExcelPath, FileMode.Open)
+            For Each row As IRow In New HSSFWorkbook(stream).GetSheet(strSheet)
+                For Each cell As ICell In row.Cells
+                    If cell.CellComment IsNot Nothing Then
+                        Assert.Equal(13, cell.CellStyle.FillForegroundColor)
+                        colMarked(New NPOI.SS.Util.CellReference(cell.RowIndex, cell.ColumnIndex).FormatAsString()) = cell.CellComment.String.String
+                    End If
+                Next
+            Next
+        End Using
+        Return colMarked
+    End Function
+
+    <Fact>
+    Public Sub EachBrokenRuleMarksItsCellAndGivesNoXml()
+        Dim frm As frmMainForm = FormWithSample()
+        EditWorkbook({"General", "B2", Nothing}, {"General", "B3", "AAACA1234"}, {"General", "B6", "99"}, {"General", "B10", 2000000.0},
+                     {"Details", "C4", "ABCPS1234K"}, {"Details", "D3", 100.5})
+
+        Assert.False(ValidateWorkbook(frm))
+
+        Dim general As Dictionary(Of String, String) = MarkedCells("General")
+        Assert.Equal({"B10", "B11", "B2", "B3", "B6"}, general.Keys.OrderBy(Function(k) k))
+        Assert.StartsWith("Mandatory : Yes.  Enter a valid name.", general("B2"))
+        Assert.Contains("Enter a valid PAN", general("B3"))
+        Assert.Contains("Select a valid state code", general("B6"))
+        Assert.Equal("Deductions under Chapter VI-A cannot be more than Gross Total Income.", general("B10"))
+        Assert.Equal("Total Income must be Gross Total Income less Deductions under Chapter VI-A.", general("B11"))
+        Dim details As Dictionary(Of String, String) = MarkedCells("Details")
+        Assert.Equal({"C4", "D3"}, details.Keys.OrderBy(Function(k) k))
+        Assert.Equal("PAN of each shareholder must be different.", details("C4"))
+        Assert.Contains("percentage up to 100", details("D3"))
+
+        ' Once corrected, the workbook passes and loses its marks.
+        File.Copy(CommonModule.strSamplePath, CommonModule.strExcelPath, True)
+        Assert.True(ValidateWorkbook(frm))
+        Assert.Empty(MarkedCells("General"))
+    End Sub
+
+    <Theory>
+    <InlineData("B1", "0.9")>
+    <InlineData("B4", 2014.0)>
+    Public Sub AWorkbookOfAnotherVersionOrYearIsRefused(ByVal strCell As String, ByVal value As Object)
+        Dim frm As frmMainForm = FormWithSample()
+        EditWorkbook({"General", strCell, value})
+        Assert.False(ValidateWorkbook(frm))
+        Assert.Empty(MarkedCells("General"))
+    End Sub
+
+    <Fact>
+    Public Sub AnOpenWorkbookIsRefusedBeforeTheChecksStart()
+        Dim frm As frmMainForm = FormWithSample()
+        CommonModule.dsDll.Reset()
+        CommonModule.dsDll.Tables.Add("Untouched")
+        Using stream As New FileStream(CommonModule.strExcelPath, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+            WithDialogsAnswered(Sub() Invoke(frm, "btnCreateXML_Click", frm, EventArgs.Empty))
+        End Using
+        Assert.True(CommonModule.dsDll.Tables.Contains("Untouched"))
     End Sub
 End Class

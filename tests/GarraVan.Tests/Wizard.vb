@@ -1,6 +1,9 @@
 Imports System.Reflection
 Imports GarraVan
 
+' Forms and the module's shared values are not for two tests at once.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs the wizard's own members as its events would: private ones through reflection.
 ''' </summary>
