@@ -6,6 +6,8 @@ cd "$(dirname "$0")"
 export MONO_IOMAP=all
 # The wizard expects a day-first date format (its log is read back by it).
 export LANG=en_IN.UTF-8
+# The update site's tests serve it on this machine (stubs/UpdateSite/serve.sh maps it the same way).
+grep -q "www.updates.example" /etc/hosts || echo "127.0.0.1 www.updates.example" >> /etc/hosts
 dotnet build ITRWizard.sln -nologo -v q || exit 1
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472)/xunit.console.exe
 rm -rf TestResults && mkdir -p TestResults

@@ -121,8 +121,8 @@ Module CommonModule
     End Function
 
     Public Sub DownLoad(strFYyr As String, strURL As String, strSaveFilePath As String, ByRef pb As ProgressBar)
-        If Not System.IO.Directory.Exists("C:\GarraVan" & strFYyr & "\Upgrade") Then
-            System.IO.Directory.CreateDirectory("C:\GarraVan" & strFYyr & "\Upgrade")
+        If Not System.IO.Directory.Exists(My.Settings.SystemDrive & "GarraVan" & strFYyr & "\Upgrade") Then
+            System.IO.Directory.CreateDirectory(My.Settings.SystemDrive & "GarraVan" & strFYyr & "\Upgrade")
         End If
         Dim buffer(1023) As Byte
 
@@ -244,8 +244,8 @@ Module CommonModule
         Try
             blnIsProductRegistered = False
             If Not System.IO.File.Exists(strActivationFileName) Then
-                If System.IO.File.Exists("C:\eFilingTaxAudit1516\Interop.eTds.Config") Then
-                    System.IO.File.Copy("C:\eFilingTaxAudit1516\Interop.eTds.Config", strActivationFileName)
+                If System.IO.File.Exists(My.Settings.SystemDrive & "eFilingTaxAudit1516\Interop.eTds.Config") Then
+                    System.IO.File.Copy(My.Settings.SystemDrive & "eFilingTaxAudit1516\Interop.eTds.Config", strActivationFileName)
                     CheckRegistrationValue(FileIO.FileSystem.ReadAllText(strActivationFileName).Trim)
                 End If
             Else

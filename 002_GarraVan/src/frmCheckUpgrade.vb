@@ -73,7 +73,7 @@ Public Class frmCheckUpgrade
 
             lblUpdate.Text = "Update file download"
 
-            If Not Directory.Exists("c:\GarraVan0910\Upgrade") Then Directory.CreateDirectory("c:\GarraVan0910\Upgrade")
+            If Not Directory.Exists(My.Settings.SystemDrive & "GarraVan0910\Upgrade") Then Directory.CreateDirectory(My.Settings.SystemDrive & "GarraVan0910\Upgrade")
 
 
             'Set up file download
@@ -85,11 +85,11 @@ Public Class frmCheckUpgrade
             lblURL.Refresh()
 
             Downloader = New FileDownloader()
-            Downloader.DownloadFileWithProgress(strPathToDownload, "c:\GarraVan0910\Upgrade\ITRUpgrade0910.exe")
+            Downloader.DownloadFileWithProgress(strPathToDownload, My.Settings.SystemDrive & "GarraVan0910\Upgrade\ITRUpgrade0910.exe")
 
             If blnError = False Then
                 Dim i2 As Object
-                i2 = Shell("c:\GarraVan0910\Upgrade\ITRUpgrade0910.exe", AppWinStyle.NormalFocus, True)
+                i2 = Shell(My.Settings.SystemDrive & "GarraVan0910\Upgrade\ITRUpgrade0910.exe", AppWinStyle.NormalFocus, True)
 
                 Me.Hide()
 

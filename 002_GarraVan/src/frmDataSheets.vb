@@ -89,7 +89,7 @@ Public Class frmDataSheets
     End Sub
 
     Private Sub btnDataSheet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDataSheet.Click
-        Dim objfrm As New frmWelcome
+        Dim objfrm As frmWelcome = frmWelcome
         objfrm.Show()
         ' Hide rather than Close, so the Closing handler does not exit the application.
         Me.Hide()

@@ -54,6 +54,7 @@ Public Class frmSplash
             DeviceAddress = 5
             strContents = "AAAAA"
             retVal = DogRead(DeviceAddress, ByteAddress, strContents)
+            strDogSrNo = strContents
             strDongleStatus = "Dongle Sr.No: " & strContents & " AY: 09-10"
             Dim asm As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly
             ' The assembly must carry an AssemblyFileVersion attribute. Without one, index 0
@@ -83,6 +84,7 @@ Public Class frmSplash
         Dim webResponse As WebResponse
         Dim frmStat As New frmStatus
         Inet1.RequestTimeout = 60
+        reqWebSite = WebRequest.Create("http://www.updates.example/ITR" & ConstStrFYyr & ".htm")
         Me.Cursor = Cursors.WaitCursor
         frmStat.Show("Connecting....")
         Application.DoEvents()
