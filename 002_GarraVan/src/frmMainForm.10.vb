@@ -83,8 +83,8 @@ Partial Public Class frmMainForm
 
     ''' <summary>
     ''' Validates the workbook's values by the rules of ITRMaster and puts them in dsMain. The first
-    ''' pass (False) reads the workbook, makes the tables of dsMain and takes the fixed cells, and
-    ''' sets strPAN, strFinYear and strCompName; the second (True) takes each row of the variable
+    ''' pass (False) reads the workbook, makes the tables of dsMain and takes the fixed cells (the
+    ''' part of the text that SplitData names), and sets strPAN, strFinYear and strCompName; the second (True) takes each row of the variable
     ''' sheets, from their start row to the first row left empty. Returns True when a value is in
     ''' error.
     ''' </summary>
@@ -100,6 +100,7 @@ Partial Public Class frmMainForm
                 SetData("ITRFixed", intIndex)
                 strExlValue = StrDvalue
                 If strSheetname <> "" Then strExlValue = dsExcel.Tables(strSheetname).Rows(CInt(mRowNo) - 2).Item(CInt(mColNo) - 1).ToString
+                If strSplitData.Length > 1 Then strExlValue = Trim(Split(strExlValue, strSplitData(0))(CInt(strSplitData(1))))
                 Validation(CInt(dsDll.Tables("ITRFixed").Rows(intIndex)("Srno")), Val(mRowNo))
                 SetMainValue(Nothing)
                 If strElement = "PAN" And strParentName = "OrgFirmInfo" Then strPAN = strExlValue

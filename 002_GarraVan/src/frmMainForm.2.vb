@@ -144,22 +144,27 @@ Partial Public Class frmMainForm
     ''' SelectionChangeCommitted fires only on a user choice, not when the year is set from code.
     ''' </summary>
     Private Sub cmbAY_SelectionChangeCommitted(sender As Object, e As System.EventArgs) Handles cmbAY.SelectionChangeCommitted
-
+        ListForms(cmbAY, cmbFormNo)
+    End Sub
+    ''' <summary>
+    ''' Lists in cmbForms the active forms of the year chosen in cmbYear.
+    ''' </summary>
+    Private Sub ListForms(ByVal cmbYear As ComboBox, ByVal cmbForms As ComboBox)
         Dim cmdSel As OleDbCommand
         Dim drSel As OleDbDataReader
         cmdSel = New OleDbCommand
         ' Active = -1 is the stored true value. Each form appears once, ordered by its highest
         ' SrNo. OLE DB binds ? by position, so the parameter name is ignored.
         cmdSel.CommandText = "SELECT FormNo,MAX(SrNo) from ITR where Active =-1 and Assyear = ? group by FormNo order by MAX(SrNo)"
-        cmdSel.Parameters.AddWithValue("@Assyear", cmbAY.Text)
+        cmdSel.Parameters.AddWithValue("@Assyear", cmbYear.Text)
         cmdSel.Connection = connITR
         connITR.Open()
         drSel = cmdSel.ExecuteReader()
         ' The list is cleared first, so a year with no active forms leaves it empty.
-        cmbFormNo.Items.Clear()
+        cmbForms.Items.Clear()
         If drSel.HasRows Then
             Do While drSel.Read()
-                cmbFormNo.Items.Add(drSel("FormNo").ToString)
+                cmbForms.Items.Add(drSel("FormNo").ToString)
             Loop
         End If
         drSel.Close()

@@ -17,21 +17,9 @@ Public Class CreateXmlTests
         Directory.Delete(strWork, True)
     End Sub
 
-    ''' <summary>The main form with 2015-16 and ITR6 chosen, and a copy of the sample as its workbook.</summary>
-    Private Function FormWithSample() As frmMainForm
-        Dim frm As frmMainForm = LoadedMainForm()
-        frm.cmbAY.Text = "2015-16"
-        Invoke(frm, "cmbAY_SelectionChangeCommitted", frm.cmbAY, EventArgs.Empty)
-        frm.cmbFormNo.SelectedIndex = 0
-        frm.txtCity.Text = "Mumbai"
-        CommonModule.strExcelPath = Path.Combine(strWork, "ITR6.xls")
-        File.Copy(CommonModule.strSamplePath, CommonModule.strExcelPath)
-        Return frm
-    End Function
-
     <Fact>
     Public Sub TheSampleBecomesAReturnInTheSchemasOrderAndIsLogged()
-        Dim frm As frmMainForm = FormWithSample()
+        Dim frm As frmMainForm = FormWithSample(strWork)
         Dim strLog As String = Path.Combine(strAppPath, "Interop.XMLSuccess.dll")
         If File.Exists(strLog) Then File.Delete(strLog)
 
@@ -53,40 +41,6 @@ Public Class CreateXmlTests
         Assert.Equal("1", frm.lblTotatLogCount.Text)
     End Sub
 
-    ''' <summary>The sample with some cells changed (sheet, cell, value; Nothing empties the cell).</summary>
-    Private Sub EditWorkbook(ByVal ParamArray edits()() As Object)
-        Dim book As IWorkbook
-        Using stream As New FileStream(CommonModule.strExcelPath, FileMode.Open)
-            book = New HSSFWorkbook(stream)
-        End Using
-        For Each edit() As Object In edits
-            Dim address As New NPOI.SS.Util.CellReference(CStr(edit(1)))
-            Dim row As IRow = If(book.GetSheet(CStr(edit(0))).GetRow(address.Row), book.GetSheet(CStr(edit(0))).CreateRow(address.Row))
-            Dim cell As ICell = If(row.GetCell(address.Col), row.CreateCell(address.Col))
-            If edit(2) Is Nothing Then
-                cell.SetBlank()
-            ElseIf TypeOf edit(2) Is String Then
-                cell.SetCellValue(CStr(edit(2)))
-            Else
-                cell.SetCellValue(CDbl(edit(2)))
-            End If
-        Next
-        Using stream As New FileStream(CommonModule.strExcelPath, FileMode.Create)
-            book.Write(stream)
-        End Using
-    End Sub
-
-    ''' <summary>Runs the template and data checks of Create XML, as its button does.</summary>
-    Private Function ValidateWorkbook(ByVal frm As frmMainForm) As Boolean
-        CommonModule.dsDll.Reset()
-        CommonModule.dsDllCopy.Reset()
-        CommonModule.dsExcel.Reset()
-        CommonModule.dsMain.Reset()
-        Dim blnValid As Boolean
-        WithDialogsAnswered(Sub() blnValid = CBool(Invoke(frm, "ValidateExcelTemplate")) AndAlso CBool(Invoke(frm, "validateExcelData")))
-        Return blnValid
-    End Function
-
     ''' <summary>The comment of each marked cell of a sheet, by address; marked cells are yellow.</summary>
     Private Function MarkedCells(ByVal strSheet As String) As Dictionary(Of String, String)
         Dim colMarked As New Dictionary(Of String, String)
@@ -105,7 +59,7 @@ Public Class CreateXmlTests
 
     <Fact>
     Public Sub EachBrokenRuleMarksItsCellAndGivesNoXml()
-        Dim frm As frmMainForm = FormWithSample()
+        Dim frm As frmMainForm = FormWithSample(strWork)
         EditWorkbook({"General", "B2", Nothing}, {"General", "B3", "AAACA1234"}, {"General", "B6", "99"}, {"General", "B10", 2000000.0},
                      {"Details", "C4", "ABCPS1234K"}, {"Details", "D3", 100.5})
 
@@ -133,7 +87,7 @@ Public Class CreateXmlTests
     <InlineData("B1", "0.9")>
     <InlineData("B4", 2014.0)>
     Public Sub AWorkbookOfAnotherVersionOrYearIsRefused(ByVal strCell As String, ByVal value As Object)
-        Dim frm As frmMainForm = FormWithSample()
+        Dim frm As frmMainForm = FormWithSample(strWork)
         EditWorkbook({"General", strCell, value})
         Assert.False(ValidateWorkbook(frm))
         Assert.Empty(MarkedCells("General"))
@@ -141,7 +95,7 @@ Public Class CreateXmlTests
 
     <Fact>
     Public Sub AnOpenWorkbookIsRefusedBeforeTheChecksStart()
-        Dim frm As frmMainForm = FormWithSample()
+        Dim frm As frmMainForm = FormWithSample(strWork)
         CommonModule.dsDll.Reset()
         CommonModule.dsDll.Tables.Add("Untouched")
         Using stream As New FileStream(CommonModule.strExcelPath, FileMode.Open, FileAccess.ReadWrite, FileShare.None)

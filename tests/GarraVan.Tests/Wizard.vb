@@ -1,5 +1,7 @@
 Imports System.Reflection
 Imports GarraVan
+Imports NPOI.HSSF.UserModel
+Imports NPOI.SS.UserModel
 
 ' Forms and the module's shared values are not for two tests at once.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -14,6 +16,52 @@ Module Wizard
 
     Public Function Field(ByVal target As Object, ByVal name As String) As Object
         Return target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(target)
+    End Function
+
+    ''' <summary>The main form with 2015-16 and ITR6 chosen, and a copy of the sample as its workbook.</summary>
+    Public Function FormWithSample(ByVal strWork As String) As frmMainForm
+        Dim frm As frmMainForm = LoadedMainForm()
+        frm.cmbAY.Text = "2015-16"
+        Invoke(frm, "cmbAY_SelectionChangeCommitted", frm.cmbAY, EventArgs.Empty)
+        frm.cmbFormNo.SelectedIndex = 0
+        frm.txtCity.Text = "Mumbai"
+        CommonModule.strExcelPath = Path.Combine(strWork, "ITR6.xls")
+        File.Copy(CommonModule.strSamplePath, CommonModule.strExcelPath)
+        Return frm
+    End Function
+
+    ''' <summary>The sample with some cells changed (sheet, cell, value; Nothing empties the cell).</summary>
+    Public Sub EditWorkbook(ByVal ParamArray edits()() As Object)
+        Dim book As IWorkbook
+        Using stream As New FileStream(CommonModule.strExcelPath, FileMode.Open)
+            book = New HSSFWorkbook(stream)
+        End Using
+        For Each edit() As Object In edits
+            Dim address As New NPOI.SS.Util.CellReference(CStr(edit(1)))
+            Dim row As IRow = If(book.GetSheet(CStr(edit(0))).GetRow(address.Row), book.GetSheet(CStr(edit(0))).CreateRow(address.Row))
+            Dim cell As ICell = If(row.GetCell(address.Col), row.CreateCell(address.Col))
+            If edit(2) Is Nothing Then
+                cell.SetBlank()
+            ElseIf TypeOf edit(2) Is String Then
+                cell.SetCellValue(CStr(edit(2)))
+            Else
+                cell.SetCellValue(CDbl(edit(2)))
+            End If
+        Next
+        Using stream As New FileStream(CommonModule.strExcelPath, FileMode.Create)
+            book.Write(stream)
+        End Using
+    End Sub
+
+    ''' <summary>Runs the template and data checks of Create XML, as its button does.</summary>
+    Public Function ValidateWorkbook(ByVal frm As frmMainForm) As Boolean
+        CommonModule.dsDll.Reset()
+        CommonModule.dsDllCopy.Reset()
+        CommonModule.dsExcel.Reset()
+        CommonModule.dsMain.Reset()
+        Dim blnValid As Boolean
+        WithDialogsAnswered(Sub() blnValid = CBool(Invoke(frm, "ValidateExcelTemplate")) AndAlso CBool(Invoke(frm, "validateExcelData")))
+        Return blnValid
     End Function
 
     ''' <summary>The main form after its Load, as the user first sees it.</summary>

@@ -9,7 +9,8 @@ INSERT INTO SheetNames VALUES ('General', 11, 2, 'F', 'General information and i
 INSERT INTO SheetNames VALUES ('Details', 102, 4, 'V', 'Details of shareholders', 3);
 
 -- One row per XML element with a value. Row 'Details' marks the columns of a V sheet; an element
--- with no sheet takes ExcelValue (its DefaultValue, or what the main form sets).
+-- with no sheet takes ExcelValue (its DefaultValue, or what the main form sets). SplitData
+-- 'separator~n' keeps part n of the cell's text, e.g. '11' of '11 - Voluntarily ...'.
 CREATE TABLE ITRMaster (Srno INTEGER, OrderNo INTEGER, ElementName TEXT, ParentName TEXT, SheetName TEXT,
   Row TEXT, Col TEXT, Validation TEXT, Mandatory TEXT, MinVal TEXT, MaxVal TEXT, ExcelValue TEXT,
   DefaultValue TEXT, ErrDesc TEXT, ErrRows TEXT, Pattern TEXT, Enum TEXT, SplitData TEXT);
@@ -24,7 +25,7 @@ INSERT INTO ITRMaster VALUES (8, 8, 'DOI', 'OrgFirmInfo', 'General', '5', '2', '
 INSERT INTO ITRMaster VALUES (9, 9, 'SurNameOrOrgName', 'AssesseeName', 'General', '2', '2', 'STRING', 'TRUE', '', '125', NULL, '', '', NULL, 'NAME', '', '');
 INSERT INTO ITRMaster VALUES (10, 10, 'StateCode', 'Address', 'General', '6', '2', 'STRING', 'TRUE', '', '2', NULL, '', '', NULL, '', 'STATE', '');
 INSERT INTO ITRMaster VALUES (11, 11, 'SurNameOrOrgName', 'AssesseeNamePO', 'General', '7', '2', 'STRING', 'TRUE', '', '125', NULL, '', '', NULL, 'NAME', '', '');
-INSERT INTO ITRMaster VALUES (12, 12, 'ReturnFileSec', 'FilingStatus', 'General', '8', '2', 'STRING', 'TRUE', '', '3', NULL, '', '', NULL, 'RETSEC', '', '');
+INSERT INTO ITRMaster VALUES (12, 12, 'ReturnFileSec', 'FilingStatus', 'General', '8', '2', 'STRING', 'TRUE', '', '3', NULL, '', '', NULL, 'RETSEC', '', ' - ~0');
 INSERT INTO ITRMaster VALUES (13, 13, 'Name', 'ShareHolderInfo', 'Details', 'Details', '2', 'STRING', 'TRUE', '', '125', NULL, '', '', NULL, 'NAME', '', '');
 INSERT INTO ITRMaster VALUES (14, 14, 'PAN', 'ShareHolderInfo', 'Details', 'Details', '3', 'STRING', 'TRUE', '', '10', NULL, '', '', NULL, 'PAN', '', '');
 INSERT INTO ITRMaster VALUES (15, 15, 'Percentage', 'ShareHolderInfo', 'Details', 'Details', '4', 'UNSIGNEDDEC', 'TRUE', '', '6,2', NULL, '', '', NULL, 'PERCENT', '', '');
