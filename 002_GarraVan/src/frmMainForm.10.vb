@@ -15,18 +15,7 @@ Partial Public Class frmMainForm
     ''' marked in it and listed by sheet.
     ''' </summary>
     Private Sub btnCreateXML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCreateXML.Click
-        If cmbAY.Text = "" Or cmbFormNo.Text = "" Or conn Is Nothing Then
-            MessageBox.Show("Please select Assessment Year and Form No.", strMessageboxCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Exit Sub
-        End If
-        If Not File.Exists(strExcelPath) Then
-            MessageBox.Show("Please select the Excel file.", strMessageboxCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Exit Sub
-        End If
-        If FileInUse(strExcelPath) Then
-            MessageBox.Show("The Excel file is open. Please close it and try again.", strMessageboxCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Exit Sub
-        End If
+        If Not ExcelFileReady(cmbAY.Text, cmbFormNo.Text, strExcelPath) Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
         ' Fill appends to tables that already exist, so every run starts from empty data sets.
         dsDll.Reset()
@@ -52,6 +41,23 @@ Partial Public Class frmMainForm
             lblStatus.Visible = False
         End Try
     End Sub
+
+    ''' <summary>
+    ''' True when a year and a form are chosen and the workbook exists and is not open; otherwise
+    ''' the user is told what is missing.
+    ''' </summary>
+    Private Function ExcelFileReady(ByVal strYear As String, ByVal strForm As String, ByVal strFile As String) As Boolean
+        Dim strMessage As String = ""
+        If strYear = "" Or strForm = "" Or conn Is Nothing Then
+            strMessage = "Please select Assessment Year and Form No."
+        ElseIf Not File.Exists(strFile) Then
+            strMessage = "Please select the Excel file."
+        ElseIf FileInUse(strFile) Then
+            strMessage = "The Excel file is open. Please close it and try again."
+        End If
+        If strMessage <> "" Then MessageBox.Show(strMessage, strMessageboxCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Return strMessage = ""
+    End Function
 
     ''' <summary>
     ''' Lists the number of marked cells of each sheet in frmError, which offers to open the

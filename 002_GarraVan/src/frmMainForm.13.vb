@@ -57,18 +57,7 @@ Partial Public Class frmMainForm
     ''' template, saved beside it as "&lt;name&gt;_New.xls".
     ''' </summary>
     Private Sub cmdGetNewExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGetNewExcel.Click
-        If cmbAY2.Text = "" Or cmbFormNo2.Text = "" Or conn Is Nothing Then
-            MessageBox.Show("Please select Assessment Year and Form No.", strMessageboxCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Exit Sub
-        End If
-        If Not File.Exists(strOlderExcelPath) Then
-            MessageBox.Show("Please select the Excel file.", strMessageboxCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Exit Sub
-        End If
-        If FileInUse(strOlderExcelPath) Then
-            MessageBox.Show("The Excel file is open. Please close it and try again.", strMessageboxCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Exit Sub
-        End If
+        If Not ExcelFileReady(cmbAY2.Text, cmbFormNo2.Text, strOlderExcelPath) Then Exit Sub
         Dim dsSheets As New DataSet
         Dim da As New System.Data.OleDb.OleDbDataAdapter("Select * from [SheetNames]", conn)
         da.Fill(dsSheets, "Sheet Names")
