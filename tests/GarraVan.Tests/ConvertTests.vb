@@ -3,17 +3,7 @@ Imports NPOI.HSSF.UserModel
 Imports NPOI.SS.UserModel
 
 Public Class ConvertTests
-    Implements IDisposable
-
-    Private ReadOnly strWork As String = Path.Combine(Path.GetTempPath(), "gv-" & Guid.NewGuid().ToString("N"))
-
-    Public Sub New()
-        Directory.CreateDirectory(strWork)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Directory.Delete(strWork, True)
-    End Sub
+    Inherits WorkFolder
 
     ''' <summary>The main form, and the XML that Create XML wrote from the sample, copied to the work folder.</summary>
     Private Function ReturnFromSample(ByRef strXml As String) As frmMainForm

@@ -4,18 +4,9 @@ Imports NPOI.HSSF.UserModel
 Imports NPOI.SS.UserModel
 
 Public Class CreateXmlTests
-    Implements IDisposable
+    Inherits WorkFolder
 
     Private ReadOnly strAppPath As String = Windows.Forms.Application.StartupPath
-    Private ReadOnly strWork As String = Path.Combine(Path.GetTempPath(), "gv-" & Guid.NewGuid().ToString("N"))
-
-    Public Sub New()
-        Directory.CreateDirectory(strWork)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Directory.Delete(strWork, True)
-    End Sub
 
     <Fact>
     Public Sub TheSampleBecomesAReturnInTheSchemasOrderAndIsLogged()

@@ -73,6 +73,23 @@ Module Wizard
 End Module
 
 ''' <summary>
+''' A test's own folder for its workbooks, made for it and deleted after it.
+''' </summary>
+Public MustInherit Class WorkFolder
+    Implements IDisposable
+
+    Protected ReadOnly strWork As String = Path.Combine(Path.GetTempPath(), "gv-" & Guid.NewGuid().ToString("N"))
+
+    Public Sub New()
+        Directory.CreateDirectory(strWork)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(strWork, True)
+    End Sub
+End Class
+
+''' <summary>
 ''' Answers the message boxes that a step shows (Enter, the default button) while it runs.
 ''' </summary>
 Module Dialogs
