@@ -11,7 +11,6 @@ Imports NPOI.SS.UserModel
 Namespace Global.System.Data.OleDb
 
     Public Class OleDbConnection
-        Implements IDisposable
 
         Friend Sqlite As SqliteConnection
         Friend Workbook As IWorkbook
@@ -89,10 +88,6 @@ Namespace Global.System.Data.OleDb
             Next
             Return dt
         End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Close()
-        End Sub
     End Class
 
     Public Class OleDbParameter
@@ -119,10 +114,6 @@ Namespace Global.System.Data.OleDb
         Implements IDisposable
 
         Public Sub New()
-        End Sub
-
-        Public Sub New(ByVal cmdText As String)
-            CommandText = cmdText
         End Sub
 
         Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection)
@@ -161,7 +152,6 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbDataReader
-        Implements IDisposable
 
         Private ReadOnly reader As IDataReader
         Private ReadOnly blnHasRows As Boolean
@@ -195,10 +185,6 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Close()
             reader.Close()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Close()
         End Sub
     End Class
 
