@@ -165,19 +165,20 @@ namespace ITR6XmlToPdf
                     }
                     #endregion
                 }
-                else if (Program.strYear == "2014-15")
+                else if (Program.strYear == "2014-15" || Program.strYear == "2015-16")
                 {
                     #region ITR6_2014-15
-                    // Same steps as the 2013-14 branch, using the 2014-15 template and the
-                    // crITR6_2014_15 report class.
+                    // Same steps as the 2013-14 branch, using the template of the year (a return
+                    // of 2015-16 wraps its schedules in an ITR6 element) and the crITR6_2014_15
+                    // report class.
                     try
                     {
-                        this.Text = "ITR6 2014-15";
+                        this.Text = "ITR6 " + Program.strYear;
                         if (File.Exists(strFileName))
                         {
-                            if (Program.strFormNo == "ITR6" && Program.strYear == "2014-15")
+                            if (Program.strFormNo == "ITR6" && (Program.strYear == "2014-15" || Program.strYear == "2015-16"))
                             {
-                                strSysXML = Application.StartupPath + "\\ITR6_XML_CRYSTAL_Temp1415.sys";
+                                strSysXML = Application.StartupPath + "\\ITR6_XML_CRYSTAL_Temp" + (Program.strYear == "2015-16" ? "1516" : "1415") + ".sys";
                                 dsXMLOutput.ReadXml(strSysXML);
                                 dsXMLOutput.Clear();
                                 dsXMLOutput.ReadXml(strFileName);
@@ -207,14 +208,14 @@ MessageBoxButtons.OK, MessageBoxIcon.Error);
             {
                 #region ITR1
 
-                // The title and template name are fixed to 2014-15, and the load runs only when
-                // the year is also 2014-15.
+                // The template is that of 2014-15, and the load runs only when the year is 2014-15
+                // or 2015-16.
                 try
                 {
-                    this.Text = "ITR1 2014-15";
+                    this.Text = "ITR1 " + Program.strYear;
                     if (File.Exists(strFileName))
                     {
-                        if (Program.strFormNo == "ITR1" && Program.strYear == "2014-15")
+                        if (Program.strFormNo == "ITR1" && (Program.strYear == "2014-15" || Program.strYear == "2015-16"))
                         {   
                             strSysXML = Application.StartupPath + "\\ITR1_XML_CRYSTAL_Temp1415.sys";
                             dsXMLOutput.ReadXml(strSysXML);
@@ -284,13 +285,13 @@ MessageBoxButtons.OK, MessageBoxIcon.Error);
                 #region ITR4S
 
                 // Same structure as the ITR1 branch, using the ITR4S template and the crITR4S
-                // report; also fixed to 2014-15.
+                // report; also for 2014-15 and 2015-16.
                 try
                 {
-                    this.Text = "ITR4S 2014-15";
+                    this.Text = "ITR4S " + Program.strYear;
                     if (File.Exists(strFileName))
                     {
-                        if (Program.strFormNo == "ITR4S" && Program.strYear == "2014-15")
+                        if (Program.strFormNo == "ITR4S" && (Program.strYear == "2014-15" || Program.strYear == "2015-16"))
                         {
                             strSysXML = Application.StartupPath + "\\ITR4S_XML_CRYSTAL_Temp1415.sys";
                             dsXMLOutput.ReadXml(strSysXML);
@@ -407,7 +408,7 @@ MessageBoxButtons.OK, MessageBoxIcon.Error);
                     }
                     #endregion
                 }
-                else if(Program.strYear == "2014-15")
+                else if(Program.strYear == "2014-15" || Program.strYear == "2015-16")
                 {
                     #region ITR5_2014-15
                     // ITR5 2014-15 creates its report inside the load step. On a binding failure
@@ -415,10 +416,10 @@ MessageBoxButtons.OK, MessageBoxIcon.Error);
                     // elsewhere.
                     try
                     {
-                        this.Text = "ITR5 2014-15";
+                        this.Text = "ITR5 " + Program.strYear;
                         if (File.Exists(strFileName))
                         {
-                            if (Program.strFormNo == "ITR5" && Program.strYear == "2014-15")
+                            if (Program.strFormNo == "ITR5" && (Program.strYear == "2014-15" || Program.strYear == "2015-16"))
                             {
                                 strSysXML = Application.StartupPath + "\\ITR5_XML_CRYSTAL_Temp1415.sys";
                                 dsXMLOutput.ReadXml(strSysXML);
@@ -463,16 +464,16 @@ MessageBoxButtons.OK, MessageBoxIcon.Error);
             else if (Program.strFormNo == "ITR4")
             {
                 #region ITR4
-                // ITR4 is fixed to 2014-15. It creates crITR4 during the load and binds through
+                // ITR4 is for 2014-15 and 2015-16. It creates crITR4 during the load and binds through
                 // the shared frmReport_ITRcrBuild.
                 try
                 {
-                    this.Text = "ITR4 2014-15";
+                    this.Text = "ITR4 " + Program.strYear;
                     if (File.Exists(strFileName))
                     {
-                        if (Program.strFormNo == "ITR4" && Program.strYear == "2014-15")
+                        if (Program.strFormNo == "ITR4" && (Program.strYear == "2014-15" || Program.strYear == "2015-16"))
                         {
-                            this.Text = "ITR4 2014-15";
+                            this.Text = "ITR4 " + Program.strYear;
                             strSysXML = Application.StartupPath + "\\ITR4_XML_CRYSTAL_Temp1415.sys";
                             dsXMLOutput.ReadXml(strSysXML);
                             dsXMLOutput.Clear();
@@ -743,7 +744,7 @@ MessageBoxButtons.OK, MessageBoxIcon.Error);
                 Application.Exit();
             }
             }
-            else if ((Program.strFormNo == "ITR6") || (Program.strFormNo == "ITR5") && (Program.strYear == "2014-15"))
+            else if ((Program.strFormNo == "ITR6" || Program.strFormNo == "ITR5") && (Program.strYear == "2014-15"))
             {
             #region ITR6 And ITR5 For 2014-15
             // ITR6 and ITR5 share one loader and one mapping; only the form table and the form

@@ -71,8 +71,9 @@ Partial Public Class frmMainForm
         End If
         lblStatusPrint.Visible = True
         lblStatusPrint.Text = "Opening " & IIf(rbPrintITRV.Checked, "ITR-V", "return") & " of " & strFormPrint & " " & strYearPrint & "..."
+        ' The report program reads the return's namespace-free copy, as frmPrintForm1's report does.
         ' Mono takes the program's folder from its path up to the last "/", so no backslash here.
-        Process.Start(Path.Combine(strAppPath, "ITR6XmlToPdf.exe"), """" & strPrintPath & """ " & strFormPrint & " " & strYearPrint & IIf(rbPrintITRV.Checked, " ITRV", ""))
+        Process.Start(Path.Combine(strAppPath, "ITR6XmlToPdf.exe"), """" & strNewXmlFile(strPrintPath) & """ " & strFormPrint & " " & strYearPrint & IIf(rbPrintITRV.Checked, " ITRV", ""))
     End Sub
 
     Private Sub cmdSamplePDf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSamplePDf.Click

@@ -1,6 +1,6 @@
 // Stand-in for the Crystal Reports viewer (see ReportDocument.cs): it draws no layout but shows what
-// its report was given: the report's name and parameters, then a tab for each table of its data
-// with the rows. Its Print button prints those tables as text; Export saves the data as XML.
+// its report was given: the title of its window (no window manager draws it here) and the report's
+// parameters, then a tab for each table of its data with the rows. Its Print button prints those tables as text; Export saves the data as XML.
 using System.Data;
 using System.Drawing;
 using System.Windows.Forms;
@@ -80,7 +80,7 @@ namespace CrystalDecisions.Windows.Forms
                 reportSource = value;
                 tables.TabPages.Clear();
                 var report = value as ReportDocument;
-                title.Text = report is ReportClass typed ? typed.ResourceName : report?.GetType().Name;
+                title.Text = FindForm()?.Text;
                 if (report != null)
                     foreach (var parameter in report.ParameterValues)
                         title.Text += "   " + parameter.Key + " = " + parameter.Value;
