@@ -3,7 +3,8 @@
 ' databases) is a SQLite file, reached through Mono.Data.Sqlite; Jet's "SELECT TOP n" is passed on
 ' as SQLite's LIMIT. OLE DB binds "?" by position and so does this stand-in. A connection whose
 ' Extended Properties name Excel reads a worksheet of an .xls as a table through NPOI, as Jet does:
-' "SELECT * FROM [Sheet$]", the first row gives the column names, every value is text (IMEX=1).
+' "SELECT * FROM [Sheet$]", the first row gives the column names, every value is text (IMEX=1): a
+' formula's value, a number in full, a date as that date, as the program reads them.
 Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
 Imports NPOI.SS.UserModel
@@ -41,7 +42,7 @@ Namespace Global.System.Data.OleDb
         End Property
 
         Public Sub Open()
-            If ConnectionString.IndexOf("Excel", StringComparison.OrdinalIgnoreCase) >= 0 Then
+            If Regex.IsMatch(ConnectionString, "Extended Properties\s*=\s*""?Excel", RegexOptions.IgnoreCase) Then
                 Using stream As New IO.FileStream(DataSource, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
                     Workbook = New NPOI.HSSF.UserModel.HSSFWorkbook(stream)
                 End Using
@@ -59,7 +60,7 @@ Namespace Global.System.Data.OleDb
         ''' <summary>
         ''' The worksheet that "SELECT * FROM [name$]" names, as Jet reads it: one column per column
         ''' of the used range, named by the first row (F1, F2 ... where it is blank), then a row per
-        ''' sheet row, values as the cells show them, empty cells as DBNull.
+        ''' sheet row, values as CellValue gives them, empty cells as DBNull.
         ''' </summary>
         Friend Function ReadSheet(ByVal sql As String) As DataTable
             Dim strSheet As String = Regex.Match(sql, "\[(.*?)\$").Groups(1).Value
@@ -81,12 +82,32 @@ Namespace Global.System.Data.OleDb
                 Dim dr As DataRow = dt.NewRow()
                 Dim row As IRow = sheet.GetRow(r)
                 For c As Integer = 0 To intCols - 1
-                    Dim strValue As String = If(row Is Nothing, "", formatter.FormatCellValue(row.GetCell(c)))
-                    If strValue <> "" Then dr(c) = strValue
+                    Dim value As Object = If(row Is Nothing, Nothing, CellValue(row.GetCell(c)))
+                    If value IsNot Nothing AndAlso value.ToString() <> "" Then dr(c) = value
                 Next
                 dt.Rows.Add(dr)
             Next
             Return dt
+        End Function
+
+        ''' <summary>
+        ''' What Jet hands on for a cell: a formula's cached value, a number as a Double, a date cell
+        ''' as a Date, text as text; Nothing for an empty or error cell. The text columns of the
+        ''' table render a number in full and a date in the current culture.
+        ''' </summary>
+        Private Shared Function CellValue(ByVal cell As ICell) As Object
+            If cell Is Nothing Then Return Nothing
+            Dim type As CellType = If(cell.CellType = CellType.Formula, cell.CachedFormulaResultType, cell.CellType)
+            Select Case type
+                Case CellType.Numeric
+                    If DateUtil.IsCellDateFormatted(cell) Then Return cell.DateCellValue
+                    Return cell.NumericCellValue
+                Case CellType.String
+                    Return cell.StringCellValue
+                Case CellType.Boolean
+                    Return cell.BooleanCellValue
+            End Select
+            Return Nothing
         End Function
     End Class
 

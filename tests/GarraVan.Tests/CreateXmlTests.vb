@@ -74,6 +74,19 @@ Public Class CreateXmlTests
         Assert.Empty(MarkedCells("General"))
     End Sub
 
+    ''' <summary>Cells are read as their values: a formula's result, a long number in full, a date as that date.</summary>
+    <Fact>
+    Public Sub CellsAreReadAsTheirValues()
+        Dim frm As frmMainForm = FormWithSample(strWork)
+        EditWorkbook({"General", "B5", New Date(2001, 4, 3)}, {"General", "B9", 123456789012.0}, {"General", "B11", "=B9-B10"})
+
+        WithDialogsAnswered(Sub() Invoke(frm, "btnCreateXML_Click", frm, EventArgs.Empty))
+
+        Dim doc As XDocument = XDocument.Load(Path.Combine(strAppPath, "ACME TRADERS PRIVATE LIMITED", "AAACA1234F_ITR6_1516.xml"))
+        Assert.Equal({"2001-04-03", "123456789012", "123456739012"},
+                     {"DOI", "GrossTotalIncome", "TotalIncome"}.Select(Function(strName) doc.Descendants().Single(Function(x) x.Name.LocalName = strName).Value))
+    End Sub
+
     <Theory>
     <InlineData("B1", "0.9")>
     <InlineData("B4", 2014.0)>

@@ -30,7 +30,10 @@ Module Wizard
         Return frm
     End Function
 
-    ''' <summary>The sample with some cells changed (sheet, cell, value; Nothing empties the cell).</summary>
+    ''' <summary>
+    ''' The sample with some cells changed (sheet, cell, value; Nothing empties the cell, "=..." is a
+    ''' formula, a Date is a date cell). Formulas keep their values, as a spreadsheet saves them.
+    ''' </summary>
     Public Sub EditWorkbook(ByVal ParamArray edits()() As Object)
         Dim book As IWorkbook
         Using stream As New FileStream(CommonModule.strExcelPath, FileMode.Open)
@@ -42,12 +45,19 @@ Module Wizard
             Dim cell As ICell = If(row.GetCell(address.Col), row.CreateCell(address.Col))
             If edit(2) Is Nothing Then
                 cell.SetBlank()
+            ElseIf TypeOf edit(2) Is Date Then
+                cell.SetCellValue(CDate(edit(2)))
+                cell.CellStyle = book.CreateCellStyle()
+                cell.CellStyle.DataFormat = 14
+            ElseIf CStr(edit(2)).StartsWith("=") Then
+                cell.SetCellFormula(Mid(CStr(edit(2)), 2))
             ElseIf TypeOf edit(2) Is String Then
                 cell.SetCellValue(CStr(edit(2)))
             Else
                 cell.SetCellValue(CDbl(edit(2)))
             End If
         Next
+        book.GetCreationHelper().CreateFormulaEvaluator().EvaluateAll()
         Using stream As New FileStream(CommonModule.strExcelPath, FileMode.Create)
             book.Write(stream)
         End Using
