@@ -16,7 +16,7 @@ Partial Public Class frmMainForm
         Dim dsReturn As New DataSet
         dsReturn.ReadXml(strNewXmlFile(strXMLPath))
         Dim dtForm As DataTable = dsReturn.Tables.Cast(Of DataTable).FirstOrDefault(Function(t) t.Columns.Contains("AssessmentYear"))
-        Dim strYear As String = IIf(dtForm Is Nothing, "", dtForm.Rows(0)("AssessmentYear").ToString)
+        Dim strYear As String = If(dtForm Is Nothing, "", dtForm.Rows(0)("AssessmentYear").ToString)
         Dim frmConvert As New frmXmltoXcel
         If strYear <> Mid(ConstStrFullYear, 1, 4) Then
             If Not chkPrevYear.Checked Then

@@ -217,10 +217,11 @@ Public Class frmPrintForm1
     End Sub
 
     ''' <summary>
-    ''' Closing this form ends the whole application.
+    ''' Closing this form ends the whole application (through Application.Exit, as the other
+    ''' forms do: under Mono, End does not finish while Application.Exit closes the forms).
     ''' </summary>
     Private Sub frmPrintForm1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        End
+        ExitApplication()
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click

@@ -63,6 +63,15 @@ Public Class ConvertTests
     End Sub
 
     <Fact>
+    Public Sub AnXmlThatIsNotAReturnIsNotConverted()
+        Dim frm As frmMainForm = LoadedMainForm()
+        CommonModule.strXMLPath = Path.Combine(strWork, "Note.xml")
+        File.WriteAllText(CommonModule.strXMLPath, "<Note><Text>Not a return</Text></Note>")
+        WithDialogsAnswered(Sub() Invoke(frm, "btnCreateExcel_Click", frm, EventArgs.Empty))
+        Assert.False(File.Exists(Path.Combine(strWork, "Note.xls")))
+    End Sub
+
+    <Fact>
     Public Sub TheConvertXmlScreenDoesTheSameConversion()
         Dim strXml As String = Nothing
         ReturnFromSample(strXml)

@@ -43,6 +43,34 @@ namespace ITR6XmlToPdf.Tests
         }
 
         [Fact]
+        public void ItrVOfAnotherYearIsNotAValidForm()
+        {
+            frmReport form = null;
+            bool done = false;
+            // Answers the message box ("Not a Valid ITR Form") with Enter while the step runs.
+            var answerer = new System.Threading.Thread(() =>
+            {
+                while (!done)
+                {
+                    System.Threading.Thread.Sleep(700);
+                    System.Diagnostics.Process.Start("xdotool", "key Return").WaitForExit();
+                }
+            });
+            answerer.Start();
+            try
+            {
+                form = Run("frmReport_BuildITRV", "ITR6_1314.xml", "ITR6", "2013-14", "ITRV");
+            }
+            finally
+            {
+                done = true;
+                answerer.Join();
+            }
+            Assert.DoesNotContain("2014-15", form.Text);
+            Assert.Empty(form.ds_crITRV.ITRV_DT.Rows);
+        }
+
+        [Fact]
         public void FullReturnFillsTheTemplatesTablesOnly()
         {
             frmReport form = Run("frmReport_Shown", "ITR6_1415.xml", "ITR6", "2014-15");
