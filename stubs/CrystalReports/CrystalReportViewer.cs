@@ -1,6 +1,7 @@
 // Stand-in for the Crystal Reports viewer (see ReportDocument.cs): it draws no layout but shows what
 // its report was given: the title of its window (no window manager draws it here) and the report's
-// parameters, then a tab for each table of its data with the rows. Its Print button prints those tables as text; Export saves the data as XML.
+// parameters, then a tab for each table of its data with the rows. Its Print button prints those
+// tables as text; Export saves the data as XML.
 using System.Data;
 using System.Drawing;
 using System.Windows.Forms;
