@@ -130,7 +130,7 @@ blnValiditionError:
             ProgressBar1.Visible = False
             lblStatus.Text = ""
             lblStatus.Visible = False
-            End
+            Exit Function
         End Try
     End Function
 
@@ -343,7 +343,7 @@ blnValiditionError:
             KillProcess()
             releaseObject(objWorkBook)
             releaseObject(objExcel)
-            End
+            Exit Function
         End Try
     End Function
 
@@ -483,10 +483,9 @@ blnValiditionError:
                 End If
             End If
 
-            ' Messages longer than 255 characters are cut to their first 125, so 300 characters
-            ' become 125.
+            ' Messages longer than 255 characters are cut to their first 255.
             If strError.Length > 255 Then
-                strError = Mid(strError, 1, 125)
+                strError = Mid(strError, 1, 255)
             End If
 
             ' A row with this Srno must exist, or Item(0) throws. The filter is cleared afterwards

@@ -84,7 +84,7 @@ Partial Public Class frmMainForm
                                 If Val(strFldVal) > 100 Then
                                     strWrongPattern = drArr(0).Item("ErrMessages").ToString
                                     Return False
-                                ElseIf Val(strFldVal) - CInt(strFldVal) Then
+                                ElseIf Not IsNumeric(strFldVal) OrElse Val(strFldVal) - CInt(strFldVal) Then
                                     strWrongPattern = drArr(0).Item("ErrMessages").ToString
                                     Return False
                                 Else
@@ -315,7 +315,7 @@ Partial Public Class frmMainForm
                 End If
                 Return True
             Case "DOUBLE"
-                If GetCharVerification(StrbaseVal, True, ".-", True) = False Then
+                If GetCharVerification(StrbaseVal, True, ".-", True) = False OrElse Not IsNumeric(StrbaseVal) Then
                     Return False
                 End If
                 If MaxLen <> "" Then

@@ -168,13 +168,13 @@ Partial Public Class frmMainForm
         Do Until srxmlFile.EndOfStream = True
             For i = 0 To dsDll.Tables(strTableName).Rows.Count - 1
                 If InStr(Trim(strReadLine), dsDll.Tables(strTableName).Rows(i).Item("LookUpafter").ToString) > 0 Then
-                    ' Copies lines until one starts with InsertAfter. This loop has no
-                    ' end-of-stream exit, so every matched LookUpafter block must contain an
-                    ' InsertAfter line.
-                    Do Until Not (Mid(Trim(strReadLine), 1, Trim(dsDll.Tables(strTableName).Rows(i).Item("InsertAfter").ToString).Length) <> Trim(dsDll.Tables(strTableName).Rows(i).Item("InsertAfter").ToString))
+                    ' Copies lines until one starts with InsertAfter, or to the end of the file,
+                    ' which ends the rules.
+                    Do Until strReadLine Is Nothing OrElse Not (Mid(Trim(strReadLine), 1, Trim(dsDll.Tables(strTableName).Rows(i).Item("InsertAfter").ToString).Length) <> Trim(dsDll.Tables(strTableName).Rows(i).Item("InsertAfter").ToString))
                         swxmlFile.WriteLine(strReadLine)
                         strReadLine = srxmlFile.ReadLine
                     Loop
+                    If strReadLine Is Nothing Then Exit For
 
                     If Mid(Trim(strReadLine), 1, Trim(dsDll.Tables(strTableName).Rows(i).Item("InsertAfter").ToString).Length) = dsDll.Tables(strTableName).Rows(i).Item("InsertAfter").ToString Then
                         swxmlFile.WriteLine(strReadLine)

@@ -89,7 +89,7 @@ Partial Public Class frmMainForm
                                     tempStr = tempStr + vbNewLine + strRow
 
                                     strRow = arrayRows(count)
-                                    If j = strText.Length - 1 Then 'Temp Parent Node for the child which is previously written
+                                    If count = arrayRows.Length - 1 Then 'Temp Parent Node for the child which is previously written
                                         If strRow.Trim() = "</" + CommonModule.strFormNo + ">" Then
                                             tempStr = tempStr + vbNewLine + strRow
 
@@ -152,7 +152,7 @@ Partial Public Class frmMainForm
                         ' recursive call at i + 1 reuses the same row.
                         If InStr(Trim(arrayRows1(count1)), CommonModule.dsDll.Tables(strTableName).Rows(i)("ElementStart").ToString) > 0 Then
                             i = i - 1
-                        ElseIf CommonModule.dsDll.Tables(strTableName).Rows(i)("MultipleRow").ToString = "Y" Then
+                        ElseIf CommonModule.dsDll.Tables(strTableName).Rows(i)("MultipleRow").ToString = "Y" AndAlso InStr(Trim(tempStr), Mid(CommonModule.dsDll.Tables(strTableName).Rows(i)("Parent").ToString, 2)) > 0 Then
                             Continue Do
                         End If
                         Exit Do

@@ -45,9 +45,14 @@ Partial Public Class frmMainForm
 
             i = 0
 
-            ' Lines before the first schedule's opening tag are copied unchanged. For ITR4S and
-            ' ITR1, the copy also stops at the single-line elements listed below.
-            Do Until Trim(hTable.Item(i)) = "<" & dsDll.Tables("Schedules").Rows(0).Item(strScheduleColumn).ToString & ">"
+            ' Lines before the opening tag of the first schedule in the file are copied unchanged
+            ' (all but the last two when there is none). For ITR4S and ITR1, the copy also stops at
+            ' the single-line elements listed below.
+            Dim colScheduleTags As New ArrayList
+            For Each drSchedule As DataRow In dsDll.Tables("Schedules").Rows
+                colScheduleTags.Add("<" & drSchedule.Item(strScheduleColumn).ToString & ">")
+            Next
+            Do Until i = hTable.Count - 2 OrElse colScheduleTags.Contains(Trim(hTable.Item(i)))
                 If strFormNo = "ITR4S" And (InStr(hTable.Item(i), "<TaxExmpIntInc>", CompareMethod.Text) > 0 Or InStr(hTable.Item(i), "<ITR4SFORM:TaxExmpIntInc>", CompareMethod.Text) > 0) Then
                     Exit Do
                 ElseIf strFormNo = "ITR4S" And (InStr(hTable.Item(i), "<TotalHeavyVehcl>", CompareMethod.Text) > 0 Or InStr(hTable.Item(i), "<ITR4SFORM:TotalHeavyVehcl>", CompareMethod.Text) > 0) Then
@@ -152,6 +157,8 @@ Partial Public Class frmMainForm
                                 ' ShiftElement is not present, so the rule is dropped. hInnerTable
                                 ' is left as it was.
                                 If l = hInnerTable.Count - 1 Then
+                                    addendum = 0
+                                    intfirst = 0
                                     hSameElement.Clear()
                                     Continue For
                                 End If
@@ -181,6 +188,8 @@ Partial Public Class frmMainForm
                                     ' ShiftAfter at 5 give 3=line4, 4=line5, 5=moved line.
                                     hSameElement.Add(l - 1, hInnerTable.Item(l))
                                     If l = hInnerTable.Count - 1 Then
+                                        addendum = 0
+                                        intfirst = 0
                                         hSameElement.Clear()
                                         Continue For
                                     End If
@@ -309,7 +318,7 @@ Partial Public Class frmMainForm
         dsMain.WriteXml(wr)
         wr.Close()
 
-        Dim sr As New StreamReader(strAppPath & "\Test.xml")
+        Dim sr As New StreamReader(strAppPath & "\Test.xml", System.Text.Encoding.Default)
         Dim sw As New StreamWriter(strAppPath & "\TestMain.xml", False)
 
 

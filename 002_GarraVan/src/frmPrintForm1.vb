@@ -68,6 +68,11 @@ Public Class frmPrintForm1
             strFormNo = "ITR6"
         Else
             MsgBox("Invalid XML File")
+            btnPrint.Enabled = True
+            btnExit.Enabled = True
+            Me.Cursor = Cursors.Default
+            lblWait.Visible = False
+            Exit Sub
         End If
         lblHead.Text = "Print Paper Return" & " - Selected Form: " & strFormNo
         If blnVerification = True Then

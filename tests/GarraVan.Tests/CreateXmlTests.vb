@@ -107,4 +107,58 @@ Public Class CreateXmlTests
         End Using
         Assert.True(CommonModule.dsDll.Tables.Contains("Untouched"))
     End Sub
+
+    <Fact>
+    Public Sub AWorkbookThatWillNotOpenIsRefusedAndTheWizardGoesOn()
+        Dim frm As frmMainForm = FormWithSample(strWork)
+        File.Delete(CommonModule.strExcelPath)
+        Assert.False(ValidateWorkbook(frm))
+        WithDialogsAnswered(Sub() Assert.False(CBool(Invoke(frm, "validateExcelData"))))
+    End Sub
+
+    ''' <summary>A number or percentage rule refuses text that is not a number, with its message.</summary>
+    <Fact>
+    Public Sub TextThatIsNotANumberFailsItsNumberRule()
+        Dim frm As frmMainForm = LoadedMainForm()
+        CommonModule.dsDll.Reset()
+        Dim pattern As DataTable = CommonModule.dsDll.Tables.Add("Pattern")
+        pattern.Columns.Add("PatternId")
+        pattern.Columns.Add("Pattern")
+        pattern.Columns.Add("IsEnum", GetType(Boolean))
+        pattern.Columns.Add("ErrMessages")
+        pattern.Rows.Add("PCT", "Percentage", False, "Enter a whole percentage.")
+        Assert.False(CBool(Invoke(frm, "ValidateFld", "50%", "", "FALSE", "", "", "", "PCT", "")))
+        Assert.Equal("Enter a whole percentage.", Field(frm, "strWrongPattern"))
+
+        frm.GetType().GetField("MinVal", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(frm, "0")
+        Assert.Equal({False, False, True}, {"-", "1-2", "12.5"}.Select(Function(strValue) CBool(Invoke(frm, "ValidateData", strValue, "DOUBLE", "", ""))))
+    End Sub
+
+    ''' <summary>
+    ''' Ordering starts at the first schedule that the file holds, and a repeated rule that runs out
+    ''' of blocks leaves the next rule to start at the first block.
+    ''' </summary>
+    <Fact>
+    Public Sub OrderingSkipsAnAbsentScheduleAndStartsEachRuleAtTheFirstBlock()
+        Dim frm As New frmMainForm
+        CommonModule.dsDll.Reset()
+        CommonModule.strFormNo = "ITR6"
+        Dim schedules As DataTable = CommonModule.dsDll.Tables.Add("Schedules")
+        schedules.Columns.Add("SrNo", GetType(Integer))
+        schedules.Columns.Add("ScheduleFinal")
+        schedules.Rows.Add(1, "A")
+        schedules.Rows.Add(2, "B")
+        Dim rules As DataTable = CommonModule.dsDll.Tables.Add("XMLOrdering1")
+        For Each strColumn As String In {"SrNo", "ScheduleId", "SeachInTo", "ShiftElement", "ShiftAfter", "MultipleRow", "Repeat"}
+            rules.Columns.Add(strColumn, If(strColumn = "SrNo" OrElse strColumn = "Repeat", GetType(Integer), GetType(String)))
+        Next
+        rules.Rows.Add(1, "2", "<B>", "<x>", "<y>", "Y", 0)
+        rules.Rows.Add(2, "2", "<B>", "<y>", "<w>", "N", 0)
+        Dim strInput As String = Path.Combine(strWork, "in.xml"), strOutput As String = Path.Combine(strWork, "out.xml")
+        File.WriteAllLines(strInput, {"<R>", "<F>", "<B>", "<x>1</x>", "<y>2</y>", "<w>3</w>", "</B>", "<B>", "<z>4</z>", "</B>", "</F>", "</R>"})
+
+        Invoke(frm, "XMLOrdering", strInput, strOutput, "XMLOrdering1", "ScheduleFinal")
+
+        Assert.Equal({"<R>", "<F>", "<B>", "<x>1</x>", "<w>3</w>", "<y>2</y>", "</B>", "<B>", "<z>4</z>", "</B>", "</F>", "</R>"}, File.ReadAllLines(strOutput))
+    End Sub
 End Class

@@ -104,4 +104,15 @@ Public Class PrintTests
         Assert.Equal(432, report.PrintOptions.PageMargins.topMargin)
         Assert.False(viewer.ShowPrintButton Or viewer.ShowExportButton)
     End Sub
+
+    <Fact>
+    Public Sub AnXmlWithoutAFormIsRefusedByTheOlderRoute()
+        Dim frm As New frmPrintForm1
+        Invoke(frm, "frmPrintForm1_Load", frm, EventArgs.Empty)
+        frm.txtXMLPath.Text = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "GarraVan.exe.config")
+        Dim intReports As Integer = Windows.Forms.Application.OpenForms.OfType(Of ITR6XmlToPdf.frmReport).Count()
+        WithDialogsAnswered(Sub() Invoke(frm, "btnPrint_Click", frm, EventArgs.Empty))
+        Assert.Equal(intReports, Windows.Forms.Application.OpenForms.OfType(Of ITR6XmlToPdf.frmReport).Count())
+        Assert.True(frm.btnPrint.Enabled AndAlso frm.btnExit.Enabled)
+    End Sub
 End Class
