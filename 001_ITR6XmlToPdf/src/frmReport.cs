@@ -413,7 +413,7 @@ MessageBoxButtons.OK, MessageBoxIcon.Error);
                     #region ITR5_2014-15
                     // ITR5 2014-15 creates its report inside the load step. On a binding failure
                     // it shows the error and rethrows, without the installer prompt used
-                    // elsewhere.
+                    // elsewhere. A missing file ends the step after its message.
                     try
                     {
                         this.Text = "ITR5 " + Program.strYear;
@@ -434,6 +434,7 @@ MessageBoxButtons.OK, MessageBoxIcon.Error);
                             MessageBox.Show("Please Select valid XML file", "eFiling",
                            MessageBoxButtons.OK, MessageBoxIcon.Error);
                             Application.Exit();
+                            return;
                         }
 
                     }

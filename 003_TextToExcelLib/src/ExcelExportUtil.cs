@@ -19,10 +19,11 @@ namespace TextToExcel.Lib
         public static void DataSetToExcel(System.Data.DataSet ds, string outputFileNameWithPath = null)
         {
             // Every exception is caught and discarded, so callers get no signal that the export
-            // did not happen.
+            // did not happen. Excel is told to quit either way.
+            Microsoft.Office.Interop.Excel.Application excel = null;
             try
             {
-                Microsoft.Office.Interop.Excel.Application excel = new Microsoft.Office.Interop.Excel.Application();
+                excel = new Microsoft.Office.Interop.Excel.Application();
                 excel.Visible = false;
 
                 // Passing true creates a workbook holding one default sheet; the added sheets go
@@ -62,6 +63,10 @@ namespace TextToExcel.Lib
             catch (Exception ex)
             {
 
+            }
+            finally
+            {
+                if (excel != null) excel.Quit();
             }
         }
 

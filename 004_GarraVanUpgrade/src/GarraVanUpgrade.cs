@@ -156,7 +156,7 @@ namespace GarraVanUpgrade
         /// Reads FileList.csv beside the updater, one "name,path" pair per line, and returns the
         /// folder for strCurrentFileName (names compared case-insensitively). It sets
         /// blnIsFileNameFound as a side effect, which callers must read straight after the call.
-        /// With no match, it returns the path from the last line read, or the previous value, with
+        /// With no match, it returns the path from the last pair read, or the previous value, with
         /// the flag false.
         /// </summary>
         public string PathFromCSV(string strCurrentFileName)
@@ -170,6 +170,9 @@ namespace GarraVanUpgrade
                     string strData = objReader.ReadLine();
                     string[] delimiterString = { "," };
                     string[] fileNameValue = strData.Split(delimiterString, System.StringSplitOptions.RemoveEmptyEntries);
+                    // A blank line or one without a "name,path" pair is skipped.
+                    if (fileNameValue.Length < 2)
+                        continue;
                     strFileName = fileNameValue[0];
                     strFilePath = fileNameValue[1];
                     // Every folder listed before the match is created, not just the one returned.
@@ -178,6 +181,7 @@ namespace GarraVanUpgrade
                     if (Operators.CompareString(Strings.UCase(strCurrentFileName), Strings.UCase(strFileName), false) == 0)
                     {
                         blnIsFileNameFound = Conversions.ToString(true);
+                        objReader.Close();
                         return strFilePath;
                     }
                     else

@@ -78,11 +78,11 @@ namespace GarraVanUpgrade.Tests
         }
 
         [Fact]
-        public void PathFromCsvMatchesAnyCaseAndMakesEveryFolderBeforeTheMatch()
+        public void PathFromCsvMatchesAnyCaseSkipsLinesWithoutAPairAndMakesEveryFolderBeforeTheMatch()
         {
             string csv = Path.Combine(System.Windows.Forms.Application.StartupPath, "FileList.csv");
             string a = Path.Combine(root, "A"), b = Path.Combine(root, "B"), c = Path.Combine(root, "C");
-            File.WriteAllText(csv, "one.txt," + a + "\nTWO.TXT," + b + "\nthree.txt," + c + "\n");
+            File.WriteAllText(csv, "one.txt," + a + "\n\nnotes\nTWO.TXT," + b + "\nthree.txt," + c + "\n\n");
             try
             {
                 var form = new GarraVanUpgrade();

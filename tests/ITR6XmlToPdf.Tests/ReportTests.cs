@@ -42,12 +42,10 @@ namespace ITR6XmlToPdf.Tests
                 new[] { row["B5"], row["B6"], row["B7"], row["B8"], row["B9"], row["B10"], row["B11"], row["B12"], row["B13"], row["B14"] });
         }
 
-        [Fact]
-        public void ItrVOfAnotherYearIsNotAValidForm()
+        /// Runs a step that shows message boxes, answering each with Enter.
+        static frmReport Answered(Func<frmReport> step)
         {
-            frmReport form = null;
             bool done = false;
-            // Answers the message box ("Not a Valid ITR Form") with Enter while the step runs.
             var answerer = new System.Threading.Thread(() =>
             {
                 while (!done)
@@ -59,15 +57,29 @@ namespace ITR6XmlToPdf.Tests
             answerer.Start();
             try
             {
-                form = Run("frmReport_BuildITRV", "ITR6_1314.xml", "ITR6", "2013-14", "ITRV");
+                return step();
             }
             finally
             {
                 done = true;
                 answerer.Join();
             }
+        }
+
+        [Fact]
+        public void ItrVOfAnotherYearIsNotAValidForm()
+        {
+            // The message box says "Not a Valid ITR Form".
+            frmReport form = Answered(() => Run("frmReport_BuildITRV", "ITR6_1314.xml", "ITR6", "2013-14", "ITRV"));
             Assert.DoesNotContain("2014-15", form.Text);
             Assert.Empty(form.ds_crITRV.ITRV_DT.Rows);
+        }
+
+        [Fact]
+        public void AMissingReturnIsReportedAndNothingIsBound()
+        {
+            frmReport form = Answered(() => Run("frmReport_Shown", "Missing.xml", "ITR5", "2014-15"));
+            Assert.Null(form.Report);
         }
 
         [Fact]
