@@ -103,8 +103,10 @@ Module CommonModule
             blnIsInternetConnected = True
 
         Catch ex1 As InvalidOperationException
+            webClient.Dispose()
             Return True
         Catch ex As Exception
+            webClient.Dispose()
             Return True
         End Try
 
@@ -130,7 +132,8 @@ Module CommonModule
         Dim response As System.Net.WebResponse = request.GetResponse()
         Dim readStream As System.IO.Stream = response.GetResponseStream()
 
-        pb.Maximum = response.ContentLength
+        ' A server that sends no length gives -1, which the bar cannot take as its maximum.
+        If response.ContentLength > 0 Then pb.Maximum = response.ContentLength
         pb.Value = 0
         Dim dsize As Integer = 0
         Dim writeStream As System.IO.Stream = System.IO.File.Create(strSaveFilePath)
@@ -140,7 +143,7 @@ Module CommonModule
                 Exit While
             Else
                 writeStream.Write(buffer, 0, bytesCount)
-                dsize += 1024
+                dsize += bytesCount
                 If dsize < pb.Maximum Then
                     pb.Value = dsize
                 End If
@@ -149,6 +152,7 @@ Module CommonModule
         End While
         readStream.Close()
         writeStream.Close()
+        response.Close()
     End Sub
 
     Sub GetFile(ByRef sUrl As Object, strProductSrNo As String, strFYyr As String, strFileName As String)
@@ -189,6 +193,8 @@ Module CommonModule
                 f.Close()
                 Return False
             End If
+        Catch ex As IO.FileNotFoundException
+            Return False
         Catch ex As IO.IOException
             Return True
         End Try
@@ -217,7 +223,7 @@ Module CommonModule
         Try
             lcid = GetSystemDefaultLCID()
             If Not SetLocaleInfo(lcid, &H1F, "dd/MM/yyyy") Then
-
+                Throw New System.ComponentModel.Win32Exception()
             End If
             MessageBox.Show("Date Format Changed Successfully. Please run application again.", strMessageboxCaption, _
                       MessageBoxButtons.OK, MessageBoxIcon.Information)

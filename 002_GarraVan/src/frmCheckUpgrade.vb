@@ -45,6 +45,7 @@ Public Class frmCheckUpgrade
         ' will be raised. An exception object is passed to this event
         ' which will describe the error that has occured
         blnError = True
+        MsgBox(ex.Message)
 
     End Sub
 

@@ -303,11 +303,13 @@ ProcessRow:
             End If
             mStreamWriter.WriteLine(str)
         Loop Until str Is Nothing
+        mStreamReader.Close()
         mStreamWriter.WriteLine("</ITRETURN:ITR>")
         mStreamWriter.Flush()
         mStreamWriter.Close()
         Dim mStreamReader2 As StreamReader = New StreamReader(strNewFile)
         Dim st = mStreamReader2.ReadToEnd()
+        mStreamReader2.Close()
         ' Valid5.xml gets the same content without the root wrapper and with every prefix removed.
         ' strTempXML now names this file instead of TFile.xml.
         st = st.Replace("<ITRETURN:ITR xsi:schemaLocation=""http://incometaxindiaefiling.gov.in/main CorpITRMain.xsd"" xmlns:ITRForm=""http://incometaxindiaefiling.gov.in/Corpmaster"" xmlns:ITR5FORM=""http://incometaxindiaefiling.gov.in/ITR5"" xmlns:ITR6FORM=""http://incometaxindiaefiling.gov.in/ITR6"" xmlns:ITR8FORM=""http://incometaxindiaefiling.gov.in/ITR8"" xmlns:ITRETURN=""http://incometaxindiaefiling.gov.in/main"" xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"">", "")

@@ -73,7 +73,10 @@ Partial Public Class frmMainForm
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
         ' Text is centred in the tab rectangle, which can differ from e.Bounds.
-        gr.DrawString(tp.Text, f, br, r, New StringFormat(sf))
+        gr.DrawString(tp.Text, f, br, r, sf)
+        br.Dispose()
+        f.Dispose()
+        sf.Dispose()
     End Sub
     ''' <summary>
     ''' The form is hidden, not closed, because closing it triggers FormClosed and ends the whole
@@ -158,7 +161,8 @@ Partial Public Class frmMainForm
         cmdSel.CommandText = "SELECT FormNo,MAX(SrNo) from ITR where Active =-1 and Assyear = ? group by FormNo order by MAX(SrNo)"
         cmdSel.Parameters.AddWithValue("@Assyear", cmbYear.Text)
         cmdSel.Connection = connITR
-        connITR.Open()
+        ' A run that failed before its Close leaves the shared connection open.
+        If connITR.State = ConnectionState.Closed Then connITR.Open()
         drSel = cmdSel.ExecuteReader()
         ' The list is cleared first, so a year with no active forms leaves it empty.
         cmbForms.Items.Clear()

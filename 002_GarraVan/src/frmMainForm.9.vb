@@ -77,9 +77,9 @@ Partial Public Class frmMainForm
             ' Splitting on every comma means no field may contain a comma.
             Row = sLine.Split(",")
             ' Fields are stored as date, PAN, name, assessment year, form number, and reordered
-            ' here to match the column order. Each line needs at least five fields, and the first
-            ' must convert to a DateTime.
-            logTable.Rows.Add(Row(0), Row(4), Row(2), Row(1), Row(3))
+            ' here to match the column order. A line with fewer than five fields, or whose first
+            ' is not a date, is skipped.
+            If Row.Length >= 5 AndAlso IsDate(Row(0)) Then logTable.Rows.Add(Row(0), Row(4), Row(2), Row(1), Row(3))
 
         Loop
 

@@ -96,6 +96,8 @@ Public Class frmSplash
         ' blanks everything but letters, digits and dots.
         readStream = New StreamReader(streamResponse, System.Text.Encoding.ASCII)
         strCurrentHTML = readStream.ReadToEnd
+        readStream.Close()
+        webResponse.Close()
         Dim strDetail As String
         strDetail = StripHTML(strCurrentHTML)
         frmStat.Show("Connected")
@@ -170,7 +172,7 @@ myErr:
         'remove everything outside of the body
         '  that might have been missed by InetCtl
         dblStartPos = InStr(1, strWebContent, "<body", CompareMethod.Text)
-        If dblStartPos > 0 Then strWebContent = Mid(strWebContent, dblStartPos - 1)
+        If dblStartPos > 0 Then strWebContent = Mid(strWebContent, dblStartPos)
         dblStopPos = InStr(1, strWebContent, "</body>", CompareMethod.Text)
         If dblStopPos > 0 Then strWebContent = Strings.Left(strWebContent, dblStopPos - 1)
         dblStartPos = InStr(1, strWebContent, "</head>", CompareMethod.Text)
@@ -220,7 +222,7 @@ myErr:
             ' Up to three digits after "&#" are read. "&#65;" becomes "A;", and the ";" is blanked
             ' later. Codes of 0 or 256 and above leave a blank instead of a character.
             ASCcode = Val(Mid(strWebContent, dblStartPos + 2, 3))
-            strWebContent = Strings.Left(strWebContent, dblStartPos - 1) & " " & Mid(strWebContent, dblStartPos + 2 + Len(Trim(Str(ASCcode))))
+            strWebContent = Strings.Left(strWebContent, dblStartPos - 1) & " " & Mid(strWebContent, dblStartPos + 2 + System.Text.RegularExpressions.Regex.Match(Mid(strWebContent, dblStartPos + 2, 3), "^[0-9]*").Length)
             If ASCcode > 0 And ASCcode < 256 Then
                 Mid(strWebContent, dblStartPos) = CChar(Chr(ASCcode))
             End If

@@ -98,6 +98,9 @@ Public Class frmValidateXSD
 
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            vr.Close()
+            srFile.Close()
         End Try
     End Sub
 
@@ -105,6 +108,7 @@ Public Class frmValidateXSD
     Private Sub ValidationHandler(ByVal sender As Object, ByVal args _
     As ValidationEventArgs)
         srFile.WriteLine(args.Message)
+        DisplayError(args.Message)
         blnErrorFound = True
 
     End Sub
@@ -145,8 +149,8 @@ Public Class frmValidateXSD
                 nErrors = nErrors + 1
                 Dim schemaField As String
                 ' Takes the text between the first and last single quote, e.g. "The 'Amt'
-                ' attribute..." gives 6, 8-1-4=3, so "Amt".
-                schemaField = Mid(strError, strError.IndexOf("'") + 2, strError.LastIndexOf("'") - 1 - strError.IndexOf("'"))
+                ' attribute..." gives 6, 8-1-4=3, so "Amt". A message with no quote gives "".
+                schemaField = Mid(strError, strError.IndexOf("'") + 2, Math.Max(0, strError.LastIndexOf("'") - 1 - strError.IndexOf("'")))
                 Dim i As Integer
                 For i = 0 To dsForm1.Tables(0).Rows.Count - 1
                     If dsForm1.Tables(0).Rows(i)("Name") = schemaField Or _
