@@ -31,7 +31,8 @@ Partial Public Class frmMainForm
 
                         strRow = strText(j)
                         ' The input ran out before ElementStart. If only the form's closing tag is
-                        ' left, the held text is passed on to the next row.
+                        ' left, the held text is passed on to the next row; else it is written
+                        ' ahead of the last line.
                         If j = strText.Length - 1 Then 'Temp Parent Node for the child which is previously written
                             If strRow.Trim() = "</" + CommonModule.strFormNo + ">" Then
                                 tempStr = tempStr + vbNewLine + strRow
@@ -40,6 +41,8 @@ Partial Public Class frmMainForm
                                 ' String.Trim.
                                 XMLOrderingExtra(tempStr.Split(vbNewLine), strWriter, i + 1, strTableName)
                                 bolSkipLoop = True
+                            Else
+                                strWriter.WriteLine(Mid(tempStr, Len(vbNewLine) + 1))
                             End If
                             Exit For
                         Else
@@ -94,6 +97,10 @@ Partial Public Class frmMainForm
                                             tempStr = tempStr + vbNewLine + strRow
 
                                             XMLOrderingExtra(tempStr.Split(vbNewLine), strWriter, i + 1, strTableName)
+                                            bolSkipLoop = True
+                                        Else
+                                            strWriter.WriteLine(Mid(tempStr, Len(vbNewLine) + 1))
+                                            strWriter.WriteLine(strRow)
                                             bolSkipLoop = True
                                         End If
                                         Exit For

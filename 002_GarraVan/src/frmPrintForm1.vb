@@ -43,7 +43,12 @@ Public Class frmPrintForm1
             txtXMLPath.Focus()
             Exit Sub
         End If
-        strXmlFile = strNewXmlFile(txtXMLPath.Text)
+        Try
+            strXmlFile = strNewXmlFile(txtXMLPath.Text)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
         btnPrint.Enabled = False
         btnExit.Enabled = False
         blnErrorFound = False

@@ -99,4 +99,16 @@ Public Class ConvertTests
                      {Cell(book, "General", "B1"), Cell(book, "General", "B2"), Cell(book, "General", "B9"), Cell(book, "Details", "B4")})
         Assert.True(ValidateWorkbook(frm))
     End Sub
+
+    ''' <summary>A field that the return leaves out stays empty, whatever follows its block's closing tag.</summary>
+    <Fact>
+    Public Sub AFieldThatTheReturnLeavesOutStaysEmpty()
+        Dim strXml As String = Nothing
+        Dim frm As frmMainForm = ReturnFromSample(strXml)
+        File.WriteAllLines(strXml, File.ReadAllLines(strXml).Where(Function(s) Not s.Contains("<ITRForm:TotalIncome>")).Select(Function(s) s.Replace("</ITRForm:PartB-TI>", "</ITRForm:PartB-TI> <!-- Part B -->")))
+        CommonModule.strXMLPath = strXml
+        WithDialogsAnswered(Sub() Invoke(frm, "btnCreateExcel_Click", frm, EventArgs.Empty))
+        Dim book As IWorkbook = OpenBook(Path.ChangeExtension(strXml, ".xls"))
+        Assert.Equal({"1000000", "", "RAVI KUMAR SHARMA"}, {Cell(book, "General", "B9"), Cell(book, "General", "B11"), Cell(book, "Details", "B3")})
+    End Sub
 End Class

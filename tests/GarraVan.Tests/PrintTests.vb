@@ -105,11 +105,13 @@ Public Class PrintTests
         Assert.False(viewer.ShowPrintButton Or viewer.ShowExportButton)
     End Sub
 
-    <Fact>
-    Public Sub AnXmlWithoutAFormIsRefusedByTheOlderRoute()
+    <Theory>
+    <InlineData("GarraVan.exe.config")>
+    <InlineData("Returns/26AS.txt")>
+    Public Sub AFileThatIsNotAReturnIsRefusedByTheOlderRoute(ByVal strFile As String)
         Dim frm As New frmPrintForm1
         Invoke(frm, "frmPrintForm1_Load", frm, EventArgs.Empty)
-        frm.txtXMLPath.Text = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "GarraVan.exe.config")
+        frm.txtXMLPath.Text = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, strFile)
         Dim intReports As Integer = Windows.Forms.Application.OpenForms.OfType(Of ITR6XmlToPdf.frmReport).Count()
         WithDialogsAnswered(Sub() Invoke(frm, "btnPrint_Click", frm, EventArgs.Empty))
         Assert.Equal(intReports, Windows.Forms.Application.OpenForms.OfType(Of ITR6XmlToPdf.frmReport).Count())
