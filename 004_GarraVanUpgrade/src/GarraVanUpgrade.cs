@@ -1,9 +1,7 @@
 using System;
-using System.ComponentModel;
 using System.Diagnostics;
-using System.Runtime.CompilerServices;
+using System.IO;
 using System.Windows.Forms;
-using Microsoft.VisualBasic;
 using Microsoft.VisualBasic.CompilerServices;
 
 namespace GarraVanUpgrade
@@ -21,13 +19,12 @@ namespace GarraVanUpgrade
         public string strFileName;
         public string strCSVPath;
         /// <summary>
-        /// Holds "True" or "False" as text through Conversions. It is only meaningful right after
-        /// PathFromCSV.
+        /// Only meaningful right after PathFromCSV.
         /// </summary>
-        public string blnIsFileNameFound = Conversions.ToString(false);
+        public bool blnIsFileNameFound = false;
         public int recCount = 0;
 
-        public GarraVanUpgrade() : base()
+        public GarraVanUpgrade()
         {
             Load += new System.EventHandler(GarraVanUpgrade_Load);
             InitializeComponent();
@@ -48,100 +45,98 @@ namespace GarraVanUpgrade
             }
         }
 
-        [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.NoOptimization)]
         private void btnExit_Click(object sender, EventArgs e)
         {
             ProjectData.EndApp();
         }
 
-        [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.NoOptimization)]
         private void GarraVanUpgrade_Load(object sender, EventArgs e)
         {
             this.Hide();
-            System.Diagnostics.Process[] OSProc;
-            string fromDir = "", ToDir = "", strFullName = "", strNetworkPath = "";
-            string[] folderstrings;
-            string strTempPath = System.Configuration.ConfigurationManager.AppSettings["InstallFolder"] ?? "C:\\GarraVan" + strFinyear;
+            Process[] runningProcesses;
+            string fromDir = "", strCsvFullName = "", strFullName = "", strTempFolder = "";
+            string[] strFiles;
+            string strInstallFolder = System.Configuration.ConfigurationManager.AppSettings["InstallFolder"] ?? "C:\\GarraVan" + strFinyear;
             try
             {
                 // Every running GarraVan process is ended so its files are not locked during the
                 // copy. Each one gets up to 3 seconds to exit.
-                OSProc = System.Diagnostics.Process.GetProcessesByName("GarraVan");
-                foreach (System.Diagnostics.Process p in OSProc)
+                runningProcesses = Process.GetProcessesByName("GarraVan");
+                foreach (Process p in runningProcesses)
                 {
                     p.Kill();
                     p.WaitForExit(3000);
                     p.Dispose();
                 }
 
-                fromDir = System.Windows.Forms.Application.StartupPath;
+                fromDir = Application.StartupPath;
                 lstFileNames.Items.Clear();
                 lstFileNames.Refresh();
-                System.Windows.Forms.Application.DoEvents();
+                Application.DoEvents();
                 // If the install folder or its executable is missing, the updater stops here.
-                if (!System.IO.Directory.Exists(strTempPath) | !System.IO.File.Exists(strTempPath + "\\GarraVan.exe"))
+                if (!Directory.Exists(strInstallFolder) | !File.Exists(strInstallFolder + "\\GarraVan.exe"))
                 {
-                    System.Windows.Forms.MessageBox.Show("GarraVan" + strFinyear + " is not installed.", "GarraVan Upgrade", MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
+                    MessageBox.Show("GarraVan" + strFinyear + " is not installed.", "GarraVan Upgrade", MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
                     ProjectData.EndApp();
                 }
-                strNetworkPath = strTempPath + "\\temp";
+                strTempFolder = strInstallFolder + "\\temp";
                 Pbr.Visible = true;
                 // Copying is skipped when the updater runs from the install folder itself, which
                 // would copy each file onto itself. The comparison is case-sensitive.
-                if (System.IO.Directory.Exists(fromDir) & Operators.CompareString(System.Windows.Forms.Application.StartupPath, strTempPath, false) != 0)
+                if (Directory.Exists(fromDir) & Application.StartupPath != strInstallFolder)
                 {
-                    folderstrings = System.IO.Directory.GetFiles(fromDir);
+                    strFiles = Directory.GetFiles(fromDir);
                     Pbr.Minimum = 0;
                     // There is one step per file, skipped files included, so the bar ends full.
                     // For example, 5 files give a range of 0..5.
-                    Pbr.Maximum = folderstrings.GetUpperBound(0) + 1;
+                    Pbr.Maximum = strFiles.GetUpperBound(0) + 1;
                     Pbr.Value = 0;
-                    foreach (string ToDir1 in System.IO.Directory.GetFiles(fromDir))
+                    foreach (string strSourceFile in Directory.GetFiles(fromDir))
                     {
                         Pbr.Value = Pbr.Value + 1;
                         // The updater executable and the CSV list are never copied.
-                        if (Operators.CompareString(Strings.UCase(System.IO.Path.GetFileName(ToDir1)), "GARRAVANUPGRADE" + strFinyear + ".EXE", false) != 0 & Operators.CompareString(Strings.UCase(System.IO.Path.GetFileName(ToDir1)), "FILELIST.CSV", false) != 0)
+                        if (Path.GetFileName(strSourceFile).ToUpper() != "GARRAVANUPGRADE" + strFinyear + ".EXE" & Path.GetFileName(strSourceFile).ToUpper() != "FILELIST.CSV")
                         {
-                            if (!System.IO.Directory.Exists(strNetworkPath))
-                                System.IO.Directory.CreateDirectory(strNetworkPath);
+                            if (!Directory.Exists(strTempFolder))
+                                Directory.CreateDirectory(strTempFolder);
                             // This is the default destination, the install folder root, used
                             // unless a rule below replaces it.
-                            strFullName = strTempPath + "\\" + System.IO.Path.GetFileName(ToDir1);
+                            strFullName = strInstallFolder + "\\" + Path.GetFileName(strSourceFile);
 
                             // get the file path from csv file
-                            ToDir = PathFromCSV(System.IO.Path.GetFileName(ToDir1)) + "\\" + System.IO.Path.GetFileName(ToDir1);
+                            strCsvFullName = PathFromCSV(Path.GetFileName(strSourceFile)) + "\\" + Path.GetFileName(strSourceFile);
                             // A CSV entry outranks the SamplePDF rule, so a listed ITR*.pdf goes
                             // to its CSV folder.
-                            if ((Conversions.ToBoolean(blnIsFileNameFound)))
-                                strFullName = ToDir;
+                            if (blnIsFileNameFound)
+                                strFullName = strCsvFullName;
                             else
                             {
                                 // Files named ITR*.pdf with no CSV entry go to the SamplePDF
                                 // subfolder. Any other unlisted file stays in the install folder
                                 // root.
-                                if (Strings.UCase(System.IO.Path.GetFileName(ToDir1)).StartsWith("ITR") & Operators.CompareString(Strings.UCase(System.IO.Path.GetExtension(ToDir1)), ".PDF", false) == 0)
+                                if (Path.GetFileName(strSourceFile).ToUpper().StartsWith("ITR") & Path.GetExtension(strSourceFile).ToUpper() == ".PDF")
                                 {
-                                    strFullName = strTempPath + "\\SamplePDF\\" + System.IO.Path.GetFileName(ToDir1);
-                                    if ((!System.IO.Directory.Exists(strTempPath + "\\SamplePDF")))
-                                        System.IO.Directory.CreateDirectory(strTempPath + "\\SamplePDF");
+                                    strFullName = strInstallFolder + "\\SamplePDF\\" + Path.GetFileName(strSourceFile);
+                                    if (!Directory.Exists(strInstallFolder + "\\SamplePDF"))
+                                        Directory.CreateDirectory(strInstallFolder + "\\SamplePDF");
                                 }
                             }
-                            lstFileNames.Items.Add("Updating..          " + System.IO.Path.GetFileName(ToDir1));
+                            lstFileNames.Items.Add("Updating..          " + Path.GetFileName(strSourceFile));
 
                             // check the file attribute of destination file and set it to normal if it is read only
-                            if (System.IO.File.Exists(strFullName))
+                            if (File.Exists(strFullName))
                             {
                                 // A read-only destination would make the overwriting Copy fail, so
                                 // the flag is cleared first.
-                                if ((System.IO.File.GetAttributes(strFullName) & System.IO.FileAttributes.ReadOnly) == System.IO.FileAttributes.ReadOnly)
-                                    System.IO.File.SetAttributes(strFullName, System.IO.FileAttributes.Archive);
+                                if ((File.GetAttributes(strFullName) & FileAttributes.ReadOnly) == FileAttributes.ReadOnly)
+                                    File.SetAttributes(strFullName, FileAttributes.Archive);
                             }
-                            System.IO.File.Copy(ToDir1, strFullName, true);
+                            File.Copy(strSourceFile, strFullName, true);
                         }
                     }
                 }
                 Pbr.Visible = false;
-                System.Windows.Forms.MessageBox.Show("Upgradation successfully over..", "GarraVan Upgrade", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
+                MessageBox.Show("Upgradation successfully over..", "GarraVan Upgrade", MessageBoxButtons.OK, MessageBoxIcon.Asterisk);
                 ProjectData.EndApp();
 
             }
@@ -149,7 +144,7 @@ namespace GarraVanUpgrade
             {
                 // Any failure ends the run with only its message shown. Files copied before the
                 // failure stay in place.
-                System.Windows.Forms.MessageBox.Show(ex.Message, "GarraVan Upgrade", MessageBoxButtons.OK, MessageBoxIcon.Error);
+                MessageBox.Show(ex.Message, "GarraVan Upgrade", MessageBoxButtons.OK, MessageBoxIcon.Error);
             }
         }
         /// <summary>
@@ -161,31 +156,31 @@ namespace GarraVanUpgrade
         /// </summary>
         public string PathFromCSV(string strCurrentFileName)
         {
-            strCSVPath = System.Windows.Forms.Application.StartupPath + "\\FileList.csv";
-            if (System.IO.File.Exists(strCSVPath))
+            strCSVPath = Application.StartupPath + "\\FileList.csv";
+            if (File.Exists(strCSVPath))
             {
-                var objReader = new System.IO.StreamReader(strCSVPath);
+                var objReader = new StreamReader(strCSVPath);
                 while (objReader.Peek() != -1)
                 {
                     string strData = objReader.ReadLine();
                     string[] delimiterString = { "," };
-                    string[] fileNameValue = strData.Split(delimiterString, System.StringSplitOptions.RemoveEmptyEntries);
+                    string[] fileNameValue = strData.Split(delimiterString, StringSplitOptions.RemoveEmptyEntries);
                     // A blank line or one without a "name,path" pair is skipped.
                     if (fileNameValue.Length < 2)
                         continue;
                     strFileName = fileNameValue[0];
                     strFilePath = fileNameValue[1];
                     // Every folder listed before the match is created, not just the one returned.
-                    if (!System.IO.Directory.Exists(strFilePath))
-                        System.IO.Directory.CreateDirectory(strFilePath);
-                    if (Operators.CompareString(Strings.UCase(strCurrentFileName), Strings.UCase(strFileName), false) == 0)
+                    if (!Directory.Exists(strFilePath))
+                        Directory.CreateDirectory(strFilePath);
+                    if (strCurrentFileName.ToUpper() == strFileName.ToUpper())
                     {
-                        blnIsFileNameFound = Conversions.ToString(true);
+                        blnIsFileNameFound = true;
                         objReader.Close();
                         return strFilePath;
                     }
                     else
-                        blnIsFileNameFound = Conversions.ToString(false);
+                        blnIsFileNameFound = false;
                 }
                 objReader.Close();
             }

@@ -87,12 +87,12 @@ namespace GarraVanUpgrade.Tests
             {
                 var form = new GarraVanUpgrade();
                 Assert.Equal(b, form.PathFromCSV("two.txt"));
-                Assert.Equal("True", form.blnIsFileNameFound);
+                Assert.True(form.blnIsFileNameFound);
                 Assert.True(Directory.Exists(a) && Directory.Exists(b));
                 Assert.False(Directory.Exists(c));
 
                 Assert.Equal(c, form.PathFromCSV("four.txt"));
-                Assert.Equal("False", form.blnIsFileNameFound);
+                Assert.False(form.blnIsFileNameFound);
                 Assert.True(Directory.Exists(c));
             }
             finally { File.Delete(csv); }
