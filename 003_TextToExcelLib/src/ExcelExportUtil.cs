@@ -1,5 +1,4 @@
 using System;
-using Excel = Microsoft.Office.Interop.Excel;
 using System.Reflection;
 using System.Data;
 using Microsoft.Office.Interop.Excel;
@@ -20,15 +19,15 @@ namespace TextToExcel.Lib
         {
             // Every exception is caught and discarded, so callers get no signal that the export
             // did not happen. Excel is told to quit either way.
-            Microsoft.Office.Interop.Excel.Application excel = null;
+            Application excel = null;
             try
             {
-                excel = new Microsoft.Office.Interop.Excel.Application();
+                excel = new Application();
                 excel.Visible = false;
 
                 // Passing true creates a workbook holding one default sheet; the added sheets go
                 // alongside it.
-                Microsoft.Office.Interop.Excel.Workbook wb = excel.Workbooks.Add(true);
+                Workbook wb = excel.Workbooks.Add(true);
 
                 foreach (System.Data.DataTable dt in ds.Tables)
                 {
@@ -38,7 +37,7 @@ namespace TextToExcel.Lib
                 bool fileSaved = true;
                 if (!string.IsNullOrEmpty(outputFileNameWithPath))
                 {
-                    wb.SaveAs(outputFileNameWithPath, System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value, Microsoft.Office.Interop.Excel.XlSaveAsAccessMode.xlNoChange, System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value);
+                    wb.SaveAs(outputFileNameWithPath, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value, XlSaveAsAccessMode.xlNoChange, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value);
                 }
                 else
                 {
@@ -46,9 +45,9 @@ namespace TextToExcel.Lib
                     // when the dialog is cancelled.
                     object fullFilePath = excel.GetSaveAsFilename("26AS", "(*.xls), *.xls", Missing.Value, Missing.Value, Missing.Value);
                     // Checking the runtime type is what tells a chosen path apart from a cancel.
-                    if (fullFilePath.GetType() == typeof(System.String))
+                    if (fullFilePath.GetType() == typeof(string))
                     {
-                        wb.SaveAs(System.Convert.ToString(fullFilePath), System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value, Microsoft.Office.Interop.Excel.XlSaveAsAccessMode.xlNoChange, System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value);
+                        wb.SaveAs(Convert.ToString(fullFilePath), Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value, XlSaveAsAccessMode.xlNoChange, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value);
 
                     }
                     else
@@ -60,7 +59,7 @@ namespace TextToExcel.Lib
 
                 wb.Close(fileSaved, Missing.Value, Missing.Value);
             }
-            catch (Exception ex)
+            catch (Exception)
             {
 
             }
@@ -70,13 +69,13 @@ namespace TextToExcel.Lib
             }
         }
 
-        private static void AddExcelSheet(System.Data.DataTable dt, Microsoft.Office.Interop.Excel.Workbook wb)
+        private static void AddExcelSheet(System.Data.DataTable dt, Workbook wb)
         {
-            Microsoft.Office.Interop.Excel.Sheets workSheets = wb.Sheets;
+            Sheets workSheets = wb.Sheets;
 
             // Add with no arguments inserts the new sheet before the active one, so later tables
             // come first in the tab order.
-            Microsoft.Office.Interop.Excel.Worksheet ws = (Microsoft.Office.Interop.Excel.Worksheet)workSheets.Add(System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value);
+            Worksheet ws = (Worksheet)workSheets.Add(Missing.Value, Missing.Value, Missing.Value, Missing.Value);
             // Excel rejects duplicate or overlong sheet names, so table names must stay unique and
             // short.
             ws.Name = dt.TableName;
