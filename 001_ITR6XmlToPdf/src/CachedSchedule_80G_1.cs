@@ -70,17 +70,17 @@ namespace ITR6XmlToPdf
         /// </summary>
         public virtual ReportDocument CreateReport()
         {
-            ReportDocument document1 = new ITR6XmlToPdf.Schedule_80G_1();
-            document1.Site = this.Site;
-            return document1;
+            ReportDocument rpt = new ITR6XmlToPdf.Schedule_80G_1();
+            rpt.Site = this.Site;
+            return rpt;
         }
         /// <summary>
         /// Returns null, leaving the request out of the cache key.
         /// </summary>
         public virtual string GetCustomizedCacheKey(RequestContext request)
         {
-            string text1 = null;
-            return text1;
+            string key = null;
+            return key;
         }
     }
 }

@@ -70,17 +70,17 @@ namespace ITR6XmlToPdf
         /// </summary>
         public virtual ReportDocument CreateReport()
         {
-            ReportDocument document1 = new ITR6XmlToPdf.Schedule_UD();
-            document1.Site = this.Site;
-            return document1;
+            ReportDocument rpt = new ITR6XmlToPdf.Schedule_UD();
+            rpt.Site = this.Site;
+            return rpt;
         }
         /// <summary>
         /// Null on every call, so requests do not alter the cache key.
         /// </summary>
         public virtual string GetCustomizedCacheKey(RequestContext request)
         {
-            string text1 = null;
-            return text1;
+            string key = null;
+            return key;
         }
     }
 }

@@ -70,17 +70,17 @@ namespace ITR6XmlToPdf.Reports.ITR6
         /// </summary>
         public virtual ReportDocument CreateReport()
         {
-            ReportDocument document1 = new ITR6XmlToPdf.Reports.ITR6.BusinessOrganization_D();
-            document1.Site = this.Site;
-            return document1;
+            ReportDocument rpt = new ITR6XmlToPdf.Reports.ITR6.BusinessOrganization_D();
+            rpt.Site = this.Site;
+            return rpt;
         }
         /// <summary>
         /// Always null, so the request never changes the cache key.
         /// </summary>
         public virtual string GetCustomizedCacheKey(RequestContext request)
         {
-            string text1 = null;
-            return text1;
+            string key = null;
+            return key;
         }
     }
 }

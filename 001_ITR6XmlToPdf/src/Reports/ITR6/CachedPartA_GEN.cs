@@ -70,17 +70,17 @@ namespace ITR6XmlToPdf.Reports.ITR6
         /// </summary>
         public virtual ReportDocument CreateReport()
         {
-            ReportDocument document1 = new ITR6XmlToPdf.Reports.ITR6.PartA_GEN();
-            document1.Site = this.Site;
-            return document1;
+            ReportDocument rpt = new ITR6XmlToPdf.Reports.ITR6.PartA_GEN();
+            rpt.Site = this.Site;
+            return rpt;
         }
         /// <summary>
         /// Gives back null, so the cache key is never customised per request.
         /// </summary>
         public virtual string GetCustomizedCacheKey(RequestContext request)
         {
-            string text1 = null;
-            return text1;
+            string key = null;
+            return key;
         }
     }
 }

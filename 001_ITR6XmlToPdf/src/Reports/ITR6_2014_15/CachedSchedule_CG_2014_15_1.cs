@@ -70,17 +70,17 @@ namespace ITR6XmlToPdf.Reports.ITR6_2014_15
         /// </summary>
         public virtual ReportDocument CreateReport()
         {
-            ReportDocument document1 = new ITR6XmlToPdf.Reports.ITR6_2014_15.Schedule_CG_2014_15_1();
-            document1.Site = this.Site;
-            return document1;
+            ReportDocument rpt = new ITR6XmlToPdf.Reports.ITR6_2014_15.Schedule_CG_2014_15_1();
+            rpt.Site = this.Site;
+            return rpt;
         }
         /// <summary>
         /// Returns null every time, so the request contributes nothing to the key.
         /// </summary>
         public virtual string GetCustomizedCacheKey(RequestContext request)
         {
-            string text1 = null;
-            return text1;
+            string key = null;
+            return key;
         }
     }
 }

@@ -72,17 +72,17 @@ namespace ITR6XmlToPdf.Reports.ITR6_2014_15
         /// </summary>
         public virtual ReportDocument CreateReport()
         {
-            ReportDocument document1 = new ITR6XmlToPdf.Reports.ITR6_2014_15.Schedule_DDT_2014_15();
-            document1.Site = this.Site;
-            return document1;
+            ReportDocument rpt = new ITR6XmlToPdf.Reports.ITR6_2014_15.Schedule_DDT_2014_15();
+            rpt.Site = this.Site;
+            return rpt;
         }
         /// <summary>
         /// Always returns null, so no key part is derived from the request.
         /// </summary>
         public virtual string GetCustomizedCacheKey(RequestContext request)
         {
-            string text1 = null;
-            return text1;
+            string key = null;
+            return key;
         }
     }
 }
