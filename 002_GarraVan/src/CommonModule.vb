@@ -51,7 +51,6 @@ Module CommonModule
 
     Sub StoreExcelProcess()
         Dim allExcelProcesses() As Process
-        Dim flag As Boolean = False
         aryExcel.Clear()
         Try
             allExcelProcesses = Process.GetProcessesByName("Excel")
@@ -65,7 +64,6 @@ Module CommonModule
     Sub GetExcelProcess()
         Dim allExcelProcesses() As Process
 
-        Dim flag As Boolean = False
         Try
             allExcelProcesses = Process.GetProcessesByName("Excel")
             For Each pp As Process In allExcelProcesses
@@ -81,7 +79,6 @@ Module CommonModule
     Sub KillProcess()
         Dim allExcelProcesses() As Process
 
-        Dim flag As Boolean = False
         Try
             allExcelProcesses = Process.GetProcessesByName("Excel")
             For Each pp As Process In allExcelProcesses

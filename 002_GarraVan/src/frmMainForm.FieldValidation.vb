@@ -6,8 +6,6 @@ Imports Microsoft.Office.Interop
 Imports TEXCELLib
 Partial Public Class frmMainForm
     Inherits System.Windows.Forms.Form
-#Region "declaration"
-#End Region
 #Region "Validate Fixed Sheet data"
     ''' <summary>
     ''' Returns False with the reason left in strWrongPattern. strFldVal is ByRef because

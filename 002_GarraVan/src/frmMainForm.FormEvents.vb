@@ -17,10 +17,6 @@ Partial Public Class frmMainForm
     Public WithEvents cmdSamplePDf As System.Windows.Forms.Button
     Private WithEvents wbSupports As System.Windows.Forms.WebBrowser
 
-#Region "Private Objects"
-
-#End Region
-
 #Region "Form Events"
     ''' <summary>
     ''' The first three tabs are fixed; the last two are matched by position from the end. Select

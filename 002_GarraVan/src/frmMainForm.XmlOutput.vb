@@ -8,9 +8,6 @@ Imports Microsoft.Office.Interop
 Partial Public Class frmMainForm
     Inherits System.Windows.Forms.Form
 
-#Region "Variable Declration"
-#End Region
-
     ''' <summary>
     ''' Rewrites strInputFile into strOutputFile schedule by schedule. Within each schedule, the
     ''' rules in table strTableName move one line to just after another. Tags are matched as whole
